@@ -37,5 +37,93 @@ namespace activelock1884
         [TypeLibFunc(64)]
         [DispId(-552)]
         public virtual extern void About();
+
+        [DispId(1745027099)]
+        public virtual extern string EncKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027098)]
+        public virtual extern string RegistryName { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027097)]
+        public virtual extern string RegCounterKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027096)]
+        public virtual extern string RegLiberationKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027095)]
+        public virtual extern string RegLastRunDateKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027094)]
+        public virtual extern string RegInitialRunDateKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027093)]
+        public virtual extern string RegRandomKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027092)]
+        public virtual extern THastType HashAlgorithm { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027091)]
+        public virtual extern string LiberationKey { [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027090)]
+        public virtual extern bool LockToComputerName { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027089)]
+        public virtual extern bool LockToHardDrive { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027088)]
+        public virtual extern bool LockToWindowsSerial { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027087)]
+        public virtual extern bool LockToRandomNumber { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027086)]
+        public virtual extern bool LockToMACAddress { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027085)]
+        public virtual extern bool UseDataLock { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027084)]
+        public virtual extern string RegistryHive { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027083)]
+        public virtual extern string RegistryKey { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027082)]
+        public virtual extern string RegistryPath { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027081)]
+        public virtual extern string SoftwareCode { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027080)]
+        public virtual extern int Counter { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027079)]
+        public virtual extern int UsedDays { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027078)]
+        public virtual extern bool RegisteredUser { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        [DispId(1745027077)]
+        public virtual extern string SoftwareName { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027076)]
+        public virtual extern string SoftwarePassword { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027075)]
+        public virtual extern string LockToCustomString { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027074)]
+        public virtual extern short LiberationKeyLength { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027073)]
+        public virtual extern short SoftwareCodeLength { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+
+        [DispId(1745027072)]
+        public virtual extern DateTime LastRunDate { [MethodImpl(MethodImplOptions.InternalCall)] get; }
+
+        public virtual extern event __ActiveLock_RegistrationEventHandler Registration;
+        public virtual extern event __ActiveLock_TransferenceEventHandler Transference;
+        public virtual extern event __ActiveLock_InvalidDateEventHandler InvalidDate;
     }
 }

@@ -51,5 +51,7 @@ namespace activelock1884
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(1610809352)]
         public virtual extern void DecryptByte([In] [Out] ref Array ByteArray, [In] [Out] [MarshalAs(UnmanagedType.BStr)] [Optional] ref string Key);
+
+        public virtual extern event __BlowFish_ProgressEventHandler Progress;
     }
 }

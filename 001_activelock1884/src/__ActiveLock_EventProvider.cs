@@ -189,9 +189,33 @@ namespace activelock1884
       this.m_ConnectionPointContainer = (IConnectionPointContainer) RCW;
     }
 
+    event __ActiveLock_RegistrationEventHandler __ActiveLock_Event.Registration { add { this.add_Registration(value); } remove { this.remove_Registration(value); } }
+    event __ActiveLock_TransferenceEventHandler __ActiveLock_Event.Transference { add { this.add_Transference(value); } remove { this.remove_Transference(value); } }
+    event __ActiveLock_InvalidDateEventHandler __ActiveLock_Event.InvalidDate { add { this.add_InvalidDate(value); } remove { this.remove_InvalidDate(value); } }
+
+    /// <summary>
+    /// Unadvises every helper still connected and releases the connection point; Dispose and the
+    /// finalizer both end here (a finalizer must not throw).
+    /// </summary>
+    private void Release()
+    {
+      if (this.m_ConnectionPoint == null)
+        return;
+      foreach (__ActiveLock_SinkHelper aEventSinkHelper in this.m_aEventSinkHelpers)
+        this.m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
+      Marshal.ReleaseComObject((object) this.m_ConnectionPoint);
+      this.m_ConnectionPoint = (IConnectionPoint) null;
+      this.m_aEventSinkHelpers = (ArrayList) null;
+    }
+
+    ~__ActiveLock_EventProvider()
+    {
+      try { this.Release(); } catch (Exception) { }
+    }
+
     public void Dispose()
     {
-      this.Finalize();
+      this.Release();
       GC.SuppressFinalize((object) this);
     }
   }

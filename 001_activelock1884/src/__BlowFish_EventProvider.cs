@@ -90,9 +90,31 @@ namespace activelock1884
       this.m_ConnectionPointContainer = (IConnectionPointContainer) RCW;
     }
 
+    event __BlowFish_ProgressEventHandler __BlowFish_Event.Progress { add { this.add_Progress(value); } remove { this.remove_Progress(value); } }
+
+    /// <summary>
+    /// Unadvises every helper still connected and releases the connection point; Dispose and the
+    /// finalizer both end here (a finalizer must not throw).
+    /// </summary>
+    private void Release()
+    {
+      if (this.m_ConnectionPoint == null)
+        return;
+      foreach (__BlowFish_SinkHelper aEventSinkHelper in this.m_aEventSinkHelpers)
+        this.m_ConnectionPoint.Unadvise(aEventSinkHelper.m_dwCookie);
+      Marshal.ReleaseComObject((object) this.m_ConnectionPoint);
+      this.m_ConnectionPoint = (IConnectionPoint) null;
+      this.m_aEventSinkHelpers = (ArrayList) null;
+    }
+
+    ~__BlowFish_EventProvider()
+    {
+      try { this.Release(); } catch (Exception) { }
+    }
+
     public void Dispose()
     {
-      this.Finalize();
+      this.Release();
       GC.SuppressFinalize((object) this);
     }
   }

@@ -1,0 +1,11 @@
+#!/usr/bin/env bash
+# Builds every part and runs all tests (under Xvfb, since the program's forms need a display).
+set -euo pipefail
+cd "$(dirname "$0")"
+dotnet build VoiceCallManager.slnx -nologo -v q
+runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+status=0
+for t in tests/*/bin/Debug/net48/*.Tests.dll; do
+  MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" || status=1
+done
+exit $status
