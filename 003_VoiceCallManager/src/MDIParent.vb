@@ -276,6 +276,21 @@ Partial Public Class MDIParent
         objSchThr = Nothing
     End Sub
 
+    ''' <summary>
+    ''' The mirror of StopSchedule: starts the schedule worker, which runs until scheduleflag is set.
+    ''' </summary>
+    Public Sub StartSchedule()
+        StatusStrip.Items(1).Text = "Schedule Started....."
+        scheduleflag = False
+        startschtool.Enabled = False
+        mnustartsch.Enabled = False
+        stopschtool.Enabled = True
+        mnustopsch.Enabled = True
+        objSchThr = New ScheduleThread
+        thrSchedule = New System.Threading.Thread(AddressOf objSchThr.Run) With {.IsBackground = True}
+        thrSchedule.Start()
+    End Sub
+
     Private Sub mnuexit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuexit.Click
         flag = True
         CloseApplication()

@@ -96,6 +96,8 @@ Module MainModule
     Public ObjPBSignal(10) As String
     Public ObjMobNo(10) As String
     Public isRegisteredUser As Boolean
+    ''' <summary>The licence component, created by the splash; Register, UnRegister and Activate use it.</summary>
+    Public Licence As Object
 
     Public Sub Connect()
         Dim ss As String

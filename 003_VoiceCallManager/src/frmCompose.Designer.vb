@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmCompose
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1145,4 +1158,103 @@ Partial Class frmCompose
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents rbmulticolumn As System.Windows.Forms.RadioButton
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents rbgroupfile As System.Windows.Forms.RadioButton
+    Friend WithEvents rbgroup As System.Windows.Forms.RadioButton
+    Friend WithEvents rbsingle As System.Windows.Forms.RadioButton
+    Friend WithEvents group1 As System.Windows.Forms.GroupBox
+    Friend WithEvents PanelText1 As System.Windows.Forms.Panel
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents cmbpro1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents txtText1 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelAud1 As System.Windows.Forms.Panel
+    Friend WithEvents txtaudio1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmbaudio1 As System.Windows.Forms.Button
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Panel5 As System.Windows.Forms.Panel
+    Friend WithEvents rdoaudio1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdotextf1 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdotext1 As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbpriority1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents cmbchannel1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents cmdformat As System.Windows.Forms.Button
+    Friend WithEvents txtmobileno As System.Windows.Forms.TextBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents cmdpath As System.Windows.Forms.Button
+    Friend WithEvents txtpath As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents cmbformat As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents PanelTextF1 As System.Windows.Forms.Panel
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents cmbprof1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdtext1 As System.Windows.Forms.Button
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txttextf1 As System.Windows.Forms.TextBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents sendtool As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents chkschedule As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents dtptime As System.Windows.Forms.DateTimePicker
+    Friend WithEvents dtpdate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents cmdsend As System.Windows.Forms.Button
+    Friend WithEvents cmdclose As System.Windows.Forms.Button
+    Friend WithEvents group3 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents cmbchannel3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents cmbpriority3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents cmbprof3 As System.Windows.Forms.ComboBox
+    Friend WithEvents txtsms3 As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents cmbto3 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents cmdpath3 As System.Windows.Forms.Button
+    Friend WithEvents txtpath3 As System.Windows.Forms.TextBox
+    Friend WithEvents group2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdcancelsearch As System.Windows.Forms.Button
+    Friend WithEvents cmdsearch As System.Windows.Forms.Button
+    Friend WithEvents txtsearch As System.Windows.Forms.TextBox
+    Friend WithEvents chkall As System.Windows.Forms.CheckBox
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents chkcontact As System.Windows.Forms.CheckedListBox
+    Friend WithEvents PanelTextF2 As System.Windows.Forms.Panel
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents cmbprof2 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdtext2 As System.Windows.Forms.Button
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents txttextf2 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelText2 As System.Windows.Forms.Panel
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents cmbpro2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtText2 As System.Windows.Forms.TextBox
+    Friend WithEvents PanelAud2 As System.Windows.Forms.Panel
+    Friend WithEvents cmdaudio2 As System.Windows.Forms.Button
+    Friend WithEvents txtaudio2 As System.Windows.Forms.TextBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Panel2 As System.Windows.Forms.Panel
+    Friend WithEvents rdoaudio2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdotextf2 As System.Windows.Forms.RadioButton
+    Friend WithEvents rdotext2 As System.Windows.Forms.RadioButton
+    Friend WithEvents cmbpriority2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbchannel2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents lstGroup As System.Windows.Forms.ListBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
+    Friend WithEvents txtpre As System.Windows.Forms.TextBox
+    Friend WithEvents Label42 As System.Windows.Forms.Label
 End Class

@@ -112,4 +112,13 @@ Public Class frmForwardFromDir
             txtaudio.Text = FolderBrowserDialog1.SelectedPath & "\"
         End If
     End Sub
+    ''' <summary>Starts the forwarder over the saved settings: the mirror of cmdstop_Click.</summary>
+    Private Sub cmdstart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        fOutFlag = False
+        objFOutbox = New ForwardOutboxClass(txtpath.Text, txtaudio.Text, cmbprofile.Text)
+        thrFOutbox = New System.Threading.Thread(AddressOf objFOutbox.CheckForwardDir) With {.IsBackground = True}
+        thrFOutbox.Start()
+        cmdstart.Enabled = False
+        cmdstop.Enabled = True
+    End Sub
 End Class

@@ -132,4 +132,13 @@ Public Class frmOutboxDirectory
             txtaudio.Text = FolderBrowserDialog1.SelectedPath & "\"
         End If
     End Sub
+    ''' <summary>Starts the folder worker over the saved settings: the mirror of cmdstop_Click.</summary>
+    Private Sub cmdstart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        dOutFlag = False
+        objDOutbox = New DirOutboxClass(txtpath.Text, txtaudio.Text, cmbchannel.Text, CInt(Val(cmbpriority.Text)), cmbprofile.Text)
+        thrDOutbox = New System.Threading.Thread(AddressOf objDOutbox.CheckOutboxDir) With {.IsBackground = True}
+        thrDOutbox.Start()
+        cmdstart.Enabled = False
+        cmdstop.Enabled = True
+    End Sub
 End Class

@@ -263,4 +263,68 @@ Public Class frmStartVoiceCall
         ' Selects the whole log on click so it can be copied in one step.
         txtlog1.SelectAll()
     End Sub
+    ''' <summary>
+    ''' Starts channel n: the mirror of its Stop handler. The engine reads the channel's port
+    ''' setting, then calls on its own thread until Voiceflag(n) is set.
+    ''' </summary>
+    Private Sub StartChannel(ByVal n As Integer, ByVal start As Button, ByVal [stop] As Button, ByVal vol As ComboBox)
+        VoiceLog(n) = ""
+        Voiceflag(n) = False
+        objVoiceCallClass(n) = New VoiceCallClass("Channel" & n, n, CInt(Val(vol.Text)))
+        thrVoiceCall(n) = New System.Threading.Thread(AddressOf objVoiceCallClass(n).PlayVoiceCall) With {.IsBackground = True}
+        thrVoiceCall(n).Start()
+        start.Enabled = False
+        [stop].Enabled = True
+        vol.Enabled = False
+    End Sub
+
+    Private Sub cmdstart1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(1, cmdstart1, cmdstop1, cmbvol1)
+    End Sub
+
+    Private Sub cmdstart2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(2, cmdstart2, cmdstop2, cmbvol2)
+    End Sub
+
+    Private Sub cmdstart3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(3, cmdstart3, cmdstop3, cmbvol3)
+    End Sub
+
+    Private Sub cmdstart4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(4, cmdstart4, cmdstop4, cmbvol4)
+    End Sub
+
+    Private Sub cmdstart5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(5, cmdstart5, cmdstop5, cmbvol5)
+    End Sub
+
+    Private Sub cmdstart6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(6, cmdstart6, cmdstop6, cmbvol6)
+    End Sub
+
+    Private Sub cmdstart7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(7, cmdstart7, cmdstop7, cmbvol7)
+    End Sub
+
+    Private Sub cmdstart8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(8, cmdstart8, cmdstop8, cmbvol8)
+    End Sub
+
+    Private Sub cmdstart9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(9, cmdstart9, cmdstop9, cmbvol9)
+    End Sub
+
+    Private Sub cmdstart10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        StartChannel(10, cmdstart10, cmdstop10, cmbvol10)
+    End Sub
+
+    ''' <summary>Starts every shown channel that is not running: the mirror of cmdstopall_Click.</summary>
+    Private Sub cmdstartall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        Dim starts() As Button = {cmdstart1, cmdstart2, cmdstart3, cmdstart4, cmdstart5, cmdstart6, cmdstart7, cmdstart8, cmdstart9, cmdstart10}
+        Dim stops() As Button = {cmdstop1, cmdstop2, cmdstop3, cmdstop4, cmdstop5, cmdstop6, cmdstop7, cmdstop8, cmdstop9, cmdstop10}
+        Dim vols() As ComboBox = {cmbvol1, cmbvol2, cmbvol3, cmbvol4, cmbvol5, cmbvol6, cmbvol7, cmbvol8, cmbvol9, cmbvol10}
+        For n As Integer = 1 To 10
+            If starts(n - 1).Enabled And starts(n - 1).Parent.Visible Then StartChannel(n, starts(n - 1), stops(n - 1), vols(n - 1))
+        Next
+    End Sub
 End Class

@@ -377,7 +377,7 @@ Public Class frmGroup
         Dim xlsheet As Microsoft.Office.Interop.Excel.Worksheet
         ' Removing "\bin\debug" (case-insensitive) lets a run from that folder find the Data
         ' folder beside the project.
-        Dim path As String = Replace(Application.StartupPath, "\bin\debug", "", Compare:=vbText)
+        Dim path As String = Replace(Application.StartupPath, "\bin\debug", "", Compare:=CompareMethod.Text)
         Dim type As String = filename.Substring(filename.LastIndexOf(".") + 1).ToLower
         If type = "xlsx" Then
             path = path & "\Data\DummyGroup.xlsx"

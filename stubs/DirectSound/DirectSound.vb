@@ -86,6 +86,12 @@ Namespace Microsoft.DirectX.DirectSound
             Return data
         End Function
 
+        ''' <summary>The same bytes, written to a stream.</summary>
+        Public Sub Read(offset As Integer, data As Stream, count As Integer, flag As LockFlag)
+            Dim b As Byte() = CType(Read(offset, GetType(Byte), flag, count), Byte())
+            data.Write(b, 0, b.Length)
+        End Sub
+
         Public Sub Dispose() Implements IDisposable.Dispose
             running = False
         End Sub

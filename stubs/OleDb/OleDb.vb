@@ -220,7 +220,7 @@ Namespace Global.System.Data.OleDb
 
         ''' <summary>Dates go in as the culture text the program writes elsewhere, booleans as 1/0.</summary>
         Function ToSqlite(v As Object) As Object
-            If TypeOf v Is DateTime Then Return Microsoft.VisualBasic.CStr(v)
+            If TypeOf v Is DateTime Then Return CStr(v)
             If TypeOf v Is Boolean Then Return If(CBool(v), 1, 0)
             Return v
         End Function
@@ -242,7 +242,7 @@ Namespace Global.System.Data.OleDb
         Public Overrides Function Invoke(args As Object()) As Object
             Dim d As DateTime? = ParseDate(args(0))
             If d Is Nothing Then Return args(0)
-            If Convert.ToString(args(1)).ToLowerInvariant() = "short date" Then Return Microsoft.VisualBasic.CStr(d.Value.Date)
+            If Convert.ToString(args(1)).ToLowerInvariant() = "short date" Then Return CStr(d.Value.Date)
             Return Microsoft.VisualBasic.Format(d.Value, Convert.ToString(args(1)))
         End Function
     End Class

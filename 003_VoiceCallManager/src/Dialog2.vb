@@ -1,0 +1,3 @@
+Public Class Dialog2
+
+End Class

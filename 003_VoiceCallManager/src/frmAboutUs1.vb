@@ -1,0 +1,3 @@
+Public Class frmAboutUs1
+
+End Class

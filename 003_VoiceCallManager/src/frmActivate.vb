@@ -1,0 +1,3 @@
+Public Class frmActivate
+
+End Class

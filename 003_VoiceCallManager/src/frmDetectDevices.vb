@@ -1,0 +1,3 @@
+Public Class frmDetectDevices
+
+End Class

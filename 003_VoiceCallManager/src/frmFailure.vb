@@ -1,0 +1,3 @@
+Public Class frmFailure
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmGroupToAudio
+
+End Class

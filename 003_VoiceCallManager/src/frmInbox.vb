@@ -1,0 +1,3 @@
+Public Class frmInbox
+
+End Class

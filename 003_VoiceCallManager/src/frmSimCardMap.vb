@@ -1,0 +1,3 @@
+Public Class frmSimCardMap
+
+End Class

@@ -1,0 +1,3 @@
+Public Class frmUserManagement
+
+End Class
