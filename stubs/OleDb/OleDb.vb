@@ -149,7 +149,7 @@ Namespace Global.System.Data.OleDb
         ''' <summary>A column's value as Jet gives it: BOOLEAN columns as Boolean, whole numbers as Integer where they fit.</summary>
         Public Function GetValue(i As Integer) As Object
             Dim v As Object = inner.GetValue(i)
-            If IsDBNull(v) Then Return v
+            If Convert.IsDBNull(v) Then Return v
             If inner.GetDataTypeName(i).ToUpperInvariant() = "BOOLEAN" Then Return Convert.ToInt64(v) <> 0
             If TypeOf v Is Long AndAlso CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue Then Return CInt(v)
             Return v
