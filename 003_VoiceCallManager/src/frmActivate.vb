@@ -1,3 +1,15 @@
 Public Class frmActivate
 
+    ''' <summary>The licence state, with the same key entry as the Register dialog.</summary>
+    Private Sub frmActivate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
+        lblname.Text = "Software Name: " & Licence.SoftwareName
+        lbldays.Text = "Used Days: " & Licence.UsedDays
+        lblstate.Text = If(isRegisteredUser, "Registered", "Not Registered")
+        Dialog1.KeyEntry(txtcode, txtkey, cmdregister)
+        AddHandler cmdregister.Click, Sub() lblstate.Text = If(isRegisteredUser, "Registered", "Not Registered")
+    End Sub
+
+    Private Sub cmdclose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdclose.Click
+        Me.Close()
+    End Sub
 End Class
