@@ -4,9 +4,13 @@ Public Class frmActivate
     Private Sub frmActivate_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         lblname.Text = "Software Name: " & Licence.SoftwareName
         lbldays.Text = "Used Days: " & Licence.UsedDays
-        lblstate.Text = If(isRegisteredUser, "Registered", "Not Registered")
+        ShowState()
         Dialog1.KeyEntry(txtcode, txtkey, cmdregister)
-        AddHandler cmdregister.Click, Sub() lblstate.Text = If(isRegisteredUser, "Registered", "Not Registered")
+        AddHandler cmdregister.Click, AddressOf ShowState
+    End Sub
+
+    Private Sub ShowState()
+        lblstate.Text = If(isRegisteredUser, "Registered", "Not Registered")
     End Sub
 
     Private Sub cmdclose_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdclose.Click

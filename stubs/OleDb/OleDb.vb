@@ -16,6 +16,12 @@ Namespace Global.System.Data.OleDb
         Friend Inner As SqliteConnection
         Public Property ConnectionString As String
 
+        ''' <summary>Jet's Format and the date collation, registered once for every SQLite connection.</summary>
+        Shared Sub New()
+            SqliteFunction.RegisterFunction(GetType(JetFormat))
+            SqliteFunction.RegisterFunction(GetType(JetDate))
+        End Sub
+
         Public Sub New()
         End Sub
 
@@ -35,8 +41,6 @@ Namespace Global.System.Data.OleDb
             Dim isNew As Boolean = Not IO.File.Exists(file)
             Inner = New SqliteConnection("Data Source=" & file & ";Version=3;Default Timeout=30")
             Inner.Open()
-            SqliteFunction.RegisterFunction(GetType(JetFormat))
-            SqliteFunction.RegisterFunction(GetType(JetDate))
             Using c As SqliteCommand = Inner.CreateCommand()
                 c.CommandText = "PRAGMA journal_mode=WAL; PRAGMA busy_timeout=30000;"
                 c.ExecuteNonQuery()

@@ -44,15 +44,19 @@ Namespace SpeechLib
 
     Public Class ISpeechObjectTokens
         Implements IEnumerable
-        Private ReadOnly tokens As New List(Of ISpeechObjectToken)
+        ''' <summary>espeak-ng's voices, asked for once.</summary>
+        Private Shared ReadOnly voices As New Lazy(Of List(Of ISpeechObjectToken))(AddressOf ReadVoices)
+        Private ReadOnly tokens As List(Of ISpeechObjectToken) = voices.Value
 
-        Friend Sub New()
+        Private Shared Function ReadVoices() As List(Of ISpeechObjectToken)
+            Dim list As New List(Of ISpeechObjectToken)
             ' espeak-ng --voices prints: Pty Language Age/Gender VoiceName File Other...
             For Each line As String In SpVoice.Run("espeak-ng", "--voices").Split(ChrW(10)).Skip(1)
                 Dim f As String() = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-                If f.Length >= 4 Then tokens.Add(New SpObjectToken(f(3), f(1)))
+                If f.Length >= 4 Then list.Add(New SpObjectToken(f(3), f(1)))
             Next
-        End Sub
+            Return list
+        End Function
 
         Public ReadOnly Property Count As Integer
             Get

@@ -61,12 +61,18 @@ Namespace SMS
             pos += ((digits + 1) \ 2) * 2
         End Sub
 
+        ''' <summary>Semi-octets read back in order, the F padding dropped.</summary>
         Protected Shared Function Swapped(ByVal s As String) As String
+            Return SwapPairs(s).Replace("F", "")
+        End Function
+
+        ''' <summary>Swaps each pair of hex digits: the semi-octet order of addresses and time stamps, both ways.</summary>
+        Friend Shared Function SwapPairs(ByVal s As String) As String
             Dim r As New Text.StringBuilder
             For i As Integer = 0 To s.Length - 2 Step 2
                 r.Append(s(i + 1)).Append(s(i))
             Next
-            Return r.ToString().Replace("F", "")
+            Return r.ToString()
         End Function
 
         ''' <summary>A service-centre time stamp: seven swapped semi-octets, year to second, then the zone.</summary>

@@ -60,12 +60,7 @@ Namespace SMS.Encoder
         ''' <summary>The digits as swapped semi-octets, padded with F.</summary>
         Private Shared Function AddressOctets(ByVal number As String) As String
             Dim d As String = number.TrimStart("+"c)
-            If d.Length Mod 2 = 1 Then d &= "F"
-            Dim r As New Text.StringBuilder
-            For i As Integer = 0 To d.Length - 2 Step 2
-                r.Append(d(i + 1)).Append(d(i))
-            Next
-            Return r.ToString()
+            Return SMSBase.SwapPairs(If(d.Length Mod 2 = 1, d & "F", d))
         End Function
     End Class
 
