@@ -5,7 +5,10 @@ cd "$(dirname "$0")"
 dotnet build VoiceCallManager.slnx -nologo -v q
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 status=0
+# Each test assembly runs with the runner beside it, so the program's start folder (Application.StartupPath) is the
+# test output, where its Data templates are.
 for t in tests/*/bin/Debug/net48/*.Tests.dll; do
-  MONO_IOMAP=all xvfb-run -a mono "$runner" "$t" || status=1
+  cp "$(dirname "$runner")"/* "$(dirname "$t")"/
+  (cd "$(dirname "$t")" && MONO_IOMAP=all xvfb-run -a mono xunit.console.exe "$(basename "$t")") || status=1
 done
 exit $status

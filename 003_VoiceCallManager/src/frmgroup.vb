@@ -236,16 +236,7 @@ Public Class frmGroup
                     End If
                     ' Every group's noofcontact is recounted from its active contacts after an
                     ' import attempt. This also happens when the file type was rejected.
-                    com1 = New OleDb.OleDbCommand("select * from groupmaster", con)
-                    dr1 = com1.ExecuteReader
-                    While dr1.Read
-                        gr = dr1("groupname")
-                        com2 = New OleDb.OleDbCommand("select count(*) from contactmaster where groupname='" & Rep(gr) & "' and active=True", con)
-                        rec = com2.ExecuteScalar()
-                        com2 = New OleDb.OleDbCommand("update groupmaster set noofcontact='" & Val(rec) & "' where groupname='" & Rep(gr) & "' ", con)
-                        com2.ExecuteNonQuery()
-                    End While
-                    dr1.Close()
+                    CountContacts()
                     RefreshForm()
                 Catch ex As Exception
                     MsgBox(ex.ToString & vbCrLf & ex.Message)
@@ -253,6 +244,38 @@ Public Class frmGroup
             End If
         Else
             MsgBox("Please Select Group,then Import Contacts of that group.", , "Select Group")
+        End If
+    End Sub
+
+    ''' <summary>Sets every group's noofcontact to the count of its active contacts.</summary>
+    Friend Shared Sub CountContacts()
+        Dim gr As String, rec As Integer
+        com1 = New OleDb.OleDbCommand("select * from groupmaster", con)
+        dr1 = com1.ExecuteReader
+        While dr1.Read
+            gr = dr1("groupname")
+            com2 = New OleDb.OleDbCommand("select count(*) from contactmaster where groupname='" & Rep(gr) & "' and active=True", con)
+            rec = com2.ExecuteScalar()
+            com2 = New OleDb.OleDbCommand("update groupmaster set noofcontact='" & Val(rec) & "' where groupname='" & Rep(gr) & "' ", con)
+            com2.ExecuteNonQuery()
+        End While
+        dr1.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Imports the contacts of file into group grp, or exports grp's contacts to file (every contact when grp
+    ''' is Nothing): Excel for .xls and .xlsx, text otherwise. frmContact's Import and Export run through here.
+    ''' </summary>
+    Friend Sub TransferFile(ByVal file As String, ByVal grp As String, ByVal import As Boolean)
+        filename = file
+        group = grp
+        Dim ext As String = LCase(file.Substring(file.LastIndexOf(".") + 1))
+        If ext = "xls" Or ext = "xlsx" Then
+            If import Then ReadExcel() Else WriteExcel()
+        ElseIf import Then
+            ReadText()
+        Else
+            WriteText()
         End If
     End Sub
 
@@ -275,6 +298,8 @@ Public Class frmGroup
         Catch ex As Exception
             MsgBox(ex.ToString & vbCrLf & ex.Message)
         End Try
+        ' Split left a sized to the last line read; the other routines fill a(0) to a(2).
+        ReDim a(10)
     End Sub
 
     Private Sub ReadExcel()
@@ -351,7 +376,7 @@ Public Class frmGroup
         file_writer.WriteLine("First Name,Last Name,Mobile No")
         ' There is no active filter here, so the group's inactive contacts are exported too,
         ' unlike the contact list.
-        com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster where groupname='" & Rep(group) & "' order by firstname", con)
+        com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster" & If(group Is Nothing, "", " where groupname='" & Rep(group) & "'") & " order by firstname", con)
         dr = com.ExecuteReader
         Do While dr.Read()
             For i = 0 To dr.FieldCount - 1
@@ -390,7 +415,7 @@ Public Class frmGroup
         fileinfo.CopyTo(filename, True)
         xlbook = xlapp.Workbooks.Open(filename)
         xlsheet = xlbook.ActiveSheet
-        com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster where groupname='" & Rep(group) & "' order by firstname", con)
+        com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster" & If(group Is Nothing, "", " where groupname='" & Rep(group) & "'") & " order by firstname", con)
         dr = com.ExecuteReader
         ' Row 1 belongs to the template, and columns A to C receive FirstName, LastName and
         ' MobileNo.

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Windows.Forms
 Imports VoiceCallManager
 
 ''' <summary>A fresh database, made from the program's schema in a folder of its own, opened on the shared connection.</summary>
@@ -16,11 +17,50 @@ Module TestDb
     End Function
 
     Sub Exec(ByVal sql As String, ParamArray values() As Object)
-        ' The program's own OleDbCommand (the database stand-in compiled into it).
+        Command(sql, values).ExecuteNonQuery()
+    End Sub
+
+    ''' <summary>The rows of a query, each as its fields joined with "|".</summary>
+    Function Rows(ByVal sql As String, ParamArray values() As Object) As List(Of String)
+        Dim r As Object = Command(sql, values).ExecuteReader(), list As New List(Of String)
+        While r.Read()
+            Dim f As New List(Of String)
+            For i As Integer = 0 To r.FieldCount - 1
+                f.Add(r(i).ToString())
+            Next
+            list.Add(String.Join("|", f))
+        End While
+        r.Close()
+        Return list
+    End Function
+
+    ' The program's own OleDbCommand (the database stand-in compiled into it).
+    Private Function Command(ByVal sql As String, ByVal values() As Object) As Object
         Dim c As Object = Activator.CreateInstance(GetType(MDIParent).Assembly.GetType("System.Data.OleDb.OleDbCommand"), sql, con)
         For Each v As Object In values
             c.Parameters.AddWithValue("?", v)
         Next
-        c.ExecuteNonQuery()
-    End Sub
+        Return c
+    End Function
+
+    ''' <summary>Runs act while every message box that opens is answered (Yes where offered); returns their captions.</summary>
+    Function Answering(ByVal act As Action) As List(Of String)
+        Dim seen As New List(Of String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
+                                       seen.Add(f.Text)
+                                       f.DialogResult = If(f.Controls.OfType(Of Button).Any(Function(b) b.Text = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            act()
+        Finally
+            t.Stop()
+        End Try
+        Return seen
+    End Function
 End Module
