@@ -9,6 +9,6 @@ status=0
 # test output, where its Data templates are.
 for t in tests/*/bin/Debug/net48/*.Tests.dll; do
   cp "$(dirname "$runner")"/* "$(dirname "$t")"/
-  (cd "$(dirname "$t")" && MONO_IOMAP=all xvfb-run -a mono xunit.console.exe "$(basename "$t")") || status=1
+  (cd "$(dirname "$t")" && MONO_IOMAP=all timeout 900 xvfb-run -a mono xunit.console.exe "$(basename "$t")") || status=1
 done
 exit $status

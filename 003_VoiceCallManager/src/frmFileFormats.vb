@@ -9,7 +9,7 @@ Public Class frmFileFormats
     Private Sub frmfileFormats_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' Drops the build-output folder so a run from the IDE finds Data beside the project.
         fpath = Replace(Application.StartupPath, "\bin\debug", "")
-        fpath = fpath + "\Data\Sample Formats\"
+        fpath = IO.Path.Combine(fpath, "Data", "Sample Formats") & IO.Path.DirectorySeparatorChar
         ' fpath is set first because checking rd1 raises CheckedChanged, which loads the images.
         rd1.Checked = True
         CheckSelection()

@@ -1,6 +1,6 @@
 ' Stand-in for SAPI's SpeechLib (the Windows text-to-speech automation library), which cannot be had here.
 ' Voices are espeak-ng's; Speak renders the text with espeak-ng and converts it with sox into the WAV format
-' that the stream's Format.Type names (SAPI's numbering 4..39).
+' that the stream's Format.Type names (SAPI's numbering 4..39), the same samples for the same text.
 Imports System.Collections
 Imports System.Diagnostics
 Imports System.IO
@@ -123,7 +123,7 @@ Namespace SpeechLib
                     Dim rates As Integer() = {8000, 11025, 12000, 16000, 22050, 24000, 32000, 44100, 48000}
                     conv = String.Format(" -r {0} -b {1} -c {2}", rates((t - 4) \ 4), If((t - 4) Mod 4 < 2, 8, 16), (t - 4) Mod 2 + 1)
                 End If
-                Run("sox", """" & raw & """" & conv & " """ & AudioOutputStream.FileName & """")
+                Run("sox", "-R """ & raw & """" & conv & " """ & AudioOutputStream.FileName & """")
                 File.Delete(raw)
             End If
             File.Delete(txt)
