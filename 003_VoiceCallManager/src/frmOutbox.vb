@@ -19,6 +19,8 @@ Public Class frmOutbox
     Dim totrow, pgnum, totpg As Integer
 
     Private Sub frmOutbox_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Mono raises Activated before Load for a new MDI child; the list is first read in Load.
+        If query Is Nothing Then Exit Sub
         Me.WindowState = FormWindowState.Maximized
         Me.Width = ScreenW
         Me.Height = ScreenH
@@ -463,8 +465,8 @@ Public Class frmOutbox
     End Sub
 
     Private Sub cmdreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdreset.Click
-        dtpfrom.Text = Now
-        dtpto.Text = Now
+        dtpfrom.Value = Now
+        dtpto.Value = Now
         txtdtfrom.Clear()
         txtdtto.Clear()
         txtmobile.Clear()
@@ -622,8 +624,8 @@ Public Class frmOutbox
 
     Private Sub serachtool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles serachtool.Click
         If Panel1.Visible = False Then
-            dtpfrom.Text = Now
-            dtpto.Text = Now
+            dtpfrom.Value = Now
+            dtpto.Value = Now
             txtdtfrom.Clear()
             txtdtto.Clear()
             txtmobile.Clear()

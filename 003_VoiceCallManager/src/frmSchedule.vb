@@ -183,7 +183,7 @@ Public Class frmSchedule
             dr1.Read()
             ' Only UnProcessed calls are paused, and other statuses are left as they are.
             If dr1("status") = "UnProcessed" Then
-                com = New OleDb.OleDbCommand("update schedulesms set status='Pause' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
+                com = New OleDb.OleDbCommand("update schedule set status='Pause' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
                 com.Parameters.AddWithValue("@mobileno", mobile)
                 com.Parameters.AddWithValue("@scheduledate", CDate(strdt))
                 com.Parameters.AddWithValue("@scheduletime", CDate(strtime))
@@ -203,7 +203,7 @@ Public Class frmSchedule
             mobile = li.SubItems(2).Text
             strdt = li.SubItems(7).Text
             strtime = li.SubItems(8).Text
-            com1 = New OleDb.OleDbCommand("select status from schedulesms where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
+            com1 = New OleDb.OleDbCommand("select status from schedule where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
             com1.Parameters.AddWithValue("@mobileno", mobile)
             com1.Parameters.AddWithValue("@scheduledate", CDate(strdt))
             com1.Parameters.AddWithValue("@scheduletime", CDate(strtime))
@@ -211,7 +211,7 @@ Public Class frmSchedule
             dr1.Read()
             ' Only paused calls are set back to UnProcessed.
             If dr1("status") = "Pause" Then
-                com = New OleDb.OleDbCommand("update schedulesms set status='UnProcessed' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
+                com = New OleDb.OleDbCommand("update schedule set status='UnProcessed' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
                 com.Parameters.AddWithValue("@mobileno", mobile)
                 com.Parameters.AddWithValue("@scheduledate", CDate(strdt))
                 com.Parameters.AddWithValue("@scheduletime", CDate(strtime))

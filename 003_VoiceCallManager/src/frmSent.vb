@@ -7,6 +7,10 @@ Public Class frmSent
     ''' This is the page size for the grid and the paging queries.
     ''' </summary>
     Dim SentCount As Integer = 1000
+    ''' <summary>The table listed, its date of today's view, and the columns and header line of its export: frmFailure sets them for fail.</summary>
+    Protected tbl As String = "Success", datecol As String = "CallDttm"
+    Protected expcols As String = "MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry"
+    Protected exphead As String = "Mobile No,PersonName,Audio Path,Channel,ProcessByChannel,Create Date Time,Priority,Call Date Time,Call Setup Duration,Call Duration,Call Complete,Reason,Detail,DTMFEntry"
     Dim str As String
     Dim filename As String
     Dim files() As String
@@ -48,6 +52,8 @@ Public Class frmSent
     ''' the current query and paging restarts at page 1 whenever the form regains focus.
     ''' </summary>
     Private Sub frmSent_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+        ' Mono raises Activated before Load for a new MDI child; the list is first read in Load.
+        If query Is Nothing Then Exit Sub
         Me.WindowState = FormWindowState.Maximized
         Me.Width = ScreenW
         Me.Height = ScreenH
@@ -57,7 +63,7 @@ Public Class frmSent
 
         ' The date match is textual, so it relies on Now.Date printing the same way as Access's
         ' Short Date format.
-        com = New OleDbCommand("select count(*) from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' ", con)
+        com = New OleDbCommand("select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' ", con)
         totrow = com.ExecuteScalar()
         pgnum = 1
         ' The page count is rounded up: 2500 rows give 3 pages, 2000 give 2, and 0 give 0.
@@ -74,11 +80,11 @@ Public Class frmSent
         Me.Height = ScreenH
         all = False
         ' The default view shows today's calls by CallDttm, at most SentCount rows.
-        query = "select top " & SentCount & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by AutoNo"
+        query = "select top " & SentCount & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by AutoNo"
         ' The export query has no date condition, so exporting from the default view writes every
         ' Success row, not only today's.
-        expquery = "select MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry from Success order by AutoNo"
-        cntquery = "select count(*) from success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' "
+        expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
+        cntquery = "select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' "
         ReadFolder()
         FillChannel()
         FillAudioPath()
@@ -89,7 +95,7 @@ Public Class frmSent
     Private Sub FillChannel()
         cmbchannel.Items.Clear()
         cmbchannel.Items.Add("Any")
-        com = New OleDbCommand("select distinct(channel) from Success", con)
+        com = New OleDbCommand("select distinct(channel) from " & tbl & "", con)
         dr = com.ExecuteReader
         Do While dr.Read
             If dr(0).ToString <> "Any" Then
@@ -101,7 +107,7 @@ Public Class frmSent
 
     Private Sub FillAudioPath()
         cmbaudio.Items.Clear()
-        com = New OleDbCommand("select distinct(audiopath) from success", con)
+        com = New OleDbCommand("select distinct(audiopath) from " & tbl & "", con)
         dr = com.ExecuteReader
         Do While dr.Read
             cmbaudio.Items.Add(dr(0))
@@ -111,7 +117,7 @@ Public Class frmSent
 
     Private Sub FillReason()
         cmbreason.Items.Clear()
-        com = New OleDbCommand("select distinct(reason) from success", con)
+        com = New OleDbCommand("select distinct(reason) from " & tbl & "", con)
         dr = com.ExecuteReader
         Do While dr.Read
             cmbreason.Items.Add(dr(0))
@@ -119,12 +125,34 @@ Public Class frmSent
         dr.Close()
     End Sub
 
-    Private Sub CreateColumn(ByVal s As String, ByVal w As Integer)
+    Protected Sub CreateColumn(ByVal s As String, ByVal w As Integer)
         col = New ColumnHeader
         col.Text = s
         col.Width = w
         col.TextAlign = HorizontalAlignment.Left
         lsvsend.Columns.Add(col)
+    End Sub
+
+    ''' <summary>The list's columns, one a field of tbl after the check-box column.</summary>
+    Protected Overridable Sub CreateColumns()
+        CreateColumn("", 30)
+        ' Width 0 hides Auto No; delete and resend still read it from SubItems(1).
+        CreateColumn("Auto No", 0)
+        CreateColumn("Mobile No", 100)
+        CreateColumn("Person Name", 70)
+        CreateColumn("AudioPath", 100)
+        CreateColumn("Channel", 80)
+        CreateColumn("ProcessChannel", 80)
+        CreateColumn("CreateDateTime", 100)
+        CreateColumn("Priority", 70)
+        CreateColumn("CallDateTime", 100)
+        CreateColumn("Duration", 70)
+        CreateColumn("CallDuration", 70)
+        CreateColumn("CallComplete", 70)
+        CreateColumn("Reason", 70)
+        CreateColumn("Detail", 70)
+        CreateColumn("MessageID", 0)
+        CreateColumn("DTMFEntry", 70)
     End Sub
 
     ''' <summary>
@@ -136,24 +164,7 @@ Public Class frmSent
             first = True
             lsvsend.View = View.Details
             lsvsend.Clear()
-            CreateColumn("", 30)
-            ' Width 0 hides Auto No; delete and resend still read it from SubItems(1).
-            CreateColumn("Auto No", 0)
-            CreateColumn("Mobile No", 100)
-            CreateColumn("Person Name", 70)
-            CreateColumn("AudioPath", 100)
-            CreateColumn("Channel", 80)
-            CreateColumn("ProcessChannel", 80)
-            CreateColumn("CreateDateTime", 100)
-            CreateColumn("Priority", 70)
-            CreateColumn("CallDateTime", 100)
-            CreateColumn("Duration", 70)
-            CreateColumn("CallDuration", 70)
-            CreateColumn("CallComplete", 70)
-            CreateColumn("Reason", 70)
-            CreateColumn("Detail", 70)
-            CreateColumn("MessageID", 0)
-            CreateColumn("DTMFEntry", 70)
+            CreateColumns()
             com = New OleDbCommand(query, con)
             dr = com.ExecuteReader
             Do While dr.Read
@@ -267,12 +278,13 @@ Public Class frmSent
                     mobile = li.SubItems(2).Text
                     ' OLE DB parameters bind by position, not by name, so the AddWithValue calls
                     ' must stay in the order of the ? marks.
-                    com = New OleDbCommand("delete from success where mobileno=? and autono=?", con)
+                    com = New OleDbCommand("delete from " & tbl & " where mobileno=? and autono=?", con)
                     com.Parameters.AddWithValue("@mobileno", mobile)
                     com.Parameters.AddWithValue("@autono", no)
                     com.ExecuteNonQuery()
                 Next
                 ObjMDI.StatusStrip.Items(0).Text = "Checked Records Deleted Successfully."
+                RefreshCaption()
                 ReadFolder()
                 ' Clearing chkall fires CheckedChanged, which unchecks every row of the reloaded
                 ' list.
@@ -341,7 +353,7 @@ Public Class frmSent
             For Each li In checkedItems
                 no = CInt(li.SubItems(1).Text)
                 mobile = li.SubItems(2).Text
-                com = New OleDbCommand("select * from success where autono=" & no, con)
+                com = New OleDbCommand("select * from " & tbl & " where autono=" & no, con)
                 dr = com.ExecuteReader()
                 If dr.Read Then
                     ' The copy gets a fresh outbox number and the current time. The Success row
@@ -375,14 +387,14 @@ Public Class frmSent
                     ' without a dot compares the whole name and is rejected as an invalid type.
                     If str.Substring(str.LastIndexOf(".") + 1).ToLower = "xls" Or str.Substring(str.LastIndexOf(".") + 1).ToLower = "xlsx" Then
                         WriteExcel()
-                        ObjMDI.StatusStrip.Items(0).Text = "Success Calls Exported to Excel File."
+                        ObjMDI.StatusStrip.Items(0).Text = tbl & " Calls Exported to Excel File."
                     ElseIf LCase(str.Substring(str.LastIndexOf(".") + 1)) = "txt" Then
                         WriteText()
-                        ObjMDI.StatusStrip.Items(0).Text = "Success Calls Exported to Text File."
+                        ObjMDI.StatusStrip.Items(0).Text = tbl & " Calls Exported to Text File."
                     ElseIf LCase(str.Substring(str.LastIndexOf(".") + 1)) = "csv" Then
                         ' CSV and text share WriteText, and both get comma-joined lines.
                         WriteText()
-                        ObjMDI.StatusStrip.Items(0).Text = "Success Calls Exported to CSV File."
+                        ObjMDI.StatusStrip.Items(0).Text = tbl & " Calls Exported to CSV File."
                     Else
                         MsgBox("Invalid File Type", , "Invalid Type")
                     End If
@@ -398,7 +410,7 @@ Public Class frmSent
     Private Sub WriteText()
         Dim sw As New StreamWriter(filename)
         ' The header order must match the column order of expquery.
-        sw.WriteLine("Mobile No,PersonName,Audio Path,Channel,ProcessByChannel,Create Date Time,Priority,Call Date Time,Call Setup Duration,Call Duration,Call Complete,Reason,Detail,DTMFEntry")
+        sw.WriteLine(exphead)
         com = New OleDbCommand(expquery, con)
         dr = com.ExecuteReader()
         ' The array is sized to the field count, so a(i) covers every column.
@@ -431,9 +443,9 @@ Public Class frmSent
         ss = Replace(Application.StartupPath, "\bin\debug", "", , , CompareMethod.Text)
         ext = filename.Substring(filename.LastIndexOf(".") + 1).ToLower
         If ext = "xlsx" Then
-            ss = ss & "\Data\DummySuccess.xlsx"
+            ss = ss & "\Data\Dummy" & tbl & ".xlsx"
         Else
-            ss = ss & "\Data\DummySuccess.xls"
+            ss = ss & "\Data\Dummy" & tbl & ".xls"
         End If
         Dim f As FileInfo = New FileInfo(ss)
         ' The template copy overwrites any file at the chosen path, and its row 1 is kept as the
@@ -446,10 +458,10 @@ Public Class frmSent
         ' Data starts at row 2, under the template header.
         k = 2
         Do While dr.Read
-            ' Chr(65) is "A", so the 14 fields fill columns A to N. expquery must return at least
-            ' 14 fields, and this letter scheme cannot go past column Z.
+            ' Chr(65) is "A", so the fields fill columns A onwards; this letter scheme cannot go past
+            ' column Z.
             j = 65
-            For i = 0 To 13
+            For i = 0 To dr.FieldCount - 1
                 xlSheet.Range(Chr(j) & k).Value = dr(i)
                 j = j + 1
             Next
@@ -491,8 +503,8 @@ Public Class frmSent
         ' Filters are reset only when the panel opens, so clicking Search while it is open keeps
         ' the typed values.
         If Panel1.Visible = False Then
-            dtpfrom.Text = Now
-            dtpto.Text = Now
+            dtpfrom.Value = Now
+            dtpto.Value = Now
             txtdtfrom.Clear()
             txtdtto.Clear()
             txtmobile.Clear()
@@ -511,9 +523,9 @@ Public Class frmSent
         all = False
         search = False
         pgnum = 1
-        query = "select top " & SentCount & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by AutoNo"
-        expquery = "select MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry from Success order by AutoNo"
-        cntquery = "select count(*) from success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' "
+        query = "select top " & SentCount & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by AutoNo"
+        expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
+        cntquery = "select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' "
         ReadFolder()
         Panel1.Hide()
     End Sub
@@ -522,16 +534,16 @@ Public Class frmSent
         all = False
         search = False
         pgnum = 1
-        query = "select top " & SentCount & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by AutoNo"
-        expquery = "select MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry from Success order by AutoNo"
-        cntquery = "select count(*) from success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' "
+        query = "select top " & SentCount & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by AutoNo"
+        expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
+        cntquery = "select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' "
         ReadFolder()
         Panel1.Hide()
     End Sub
 
     Private Sub cmdreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdreset.Click
-        dtpfrom.Text = Now
-        dtpto.Text = Now
+        dtpfrom.Value = Now
+        dtpto.Value = Now
         txtdtfrom.Clear()
         txtdtto.Clear()
         txtmobile.Clear()
@@ -566,9 +578,9 @@ Public Class frmSent
         End If
         flag = False
         desc1 = False
-        expquery = "select MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry from Success where "
-        query = "select top " & SentCount & " * from Success where"
-        cntquery = "select count(*) from success where"
+        expquery = "select " & expcols & " from " & tbl & " where "
+        query = "select top " & SentCount & " * from " & tbl & " where"
+        cntquery = "select count(*) from " & tbl & " where"
         ' A date range is applied only when both boxes are filled; one box alone adds no
         ' condition.
         If txtdtfrom.Text <> "" And txtdtto.Text <> "" Then
@@ -669,9 +681,9 @@ Public Class frmSent
         all = True
         search = False
         pgnum = 1
-        query = "select * from Success order by AutoNo"
-        expquery = "select MobileNo,PersonName,AudioPath,Channel,ProcessByChannel,CreateddtTm,Priority,CallDttm,CallSetupDuration,CallDuration,CallComplete,Reason,Detail,DTMFEntry from Success order by AutoNo"
-        cntquery = "select count(*) from success"
+        query = "select * from " & tbl & " order by AutoNo"
+        expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
+        cntquery = "select count(*) from " & tbl & ""
         ReadFolder()
     End Sub
 
@@ -693,17 +705,17 @@ Public Class frmSent
             ' of those in ascending order. With 2500 rows and page 2, the inner query keeps
             ' positions 1001-2500 and the outer returns 1001-2000. The bracket-and-period form is
             ' the Jet syntax for a derived table.
-            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
+            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
         Else
             If Not desc1 Then
                 ' This is the same two-step paging over the saved search conditions. wherepart
                 ' plus " order by autono desc" picks the tail, then the outer wherepart1 restores
                 ' ascending order.
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
             Else
                 ' With desc1 set, both orders are reversed, so pages count down from the highest
                 ' AutoNo.
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
             End If
         End If
         ReadFolder()
@@ -713,12 +725,12 @@ Public Class frmSent
         ' totrow and totpg come from the last load.
         pgnum = totpg
         If Not search Then
-            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
+            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
         Else
             If Not desc1 Then
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
             Else
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
             End If
         End If
         ReadFolder()
@@ -730,12 +742,12 @@ Public Class frmSent
             pgnum = pgnum - 1
         End If
         If Not search Then
-            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
+            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
         Else
             If Not desc1 Then
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
             Else
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
             End If
         End If
         ReadFolder()
@@ -747,12 +759,12 @@ Public Class frmSent
             pgnum = pgnum + 1
         End If
         If Not search Then
-            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where Format (CallDttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
+            query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
         Else
             If Not desc1 Then
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & " desc; ]. as t1 " & wherepart1
             Else
-                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from Success where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
+                query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where " & wherepart & wherepart1 & "; ]. as t1 " & wherepart1 & " desc"
             End If
         End If
         ReadFolder()

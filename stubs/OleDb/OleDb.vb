@@ -39,7 +39,7 @@ Namespace Global.System.Data.OleDb
         Public Sub Open()
             Dim file As String = Regex.Match(ConnectionString, "Data Source=([^;]*)", RegexOptions.IgnoreCase).Groups(1).Value.Replace("\", "/")
             Dim isNew As Boolean = Not IO.File.Exists(file)
-            Inner = New SqliteConnection("Data Source=" & file & ";Version=3;Default Timeout=30")
+            Inner = New SqliteConnection("Data Source=" & file & ";Version=3;Default Timeout=30;Journal Mode=WAL")
             Inner.Open()
             Using c As SqliteCommand = Inner.CreateCommand()
                 c.CommandText = "PRAGMA journal_mode=WAL; PRAGMA busy_timeout=30000;"

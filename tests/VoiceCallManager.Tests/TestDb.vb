@@ -43,8 +43,11 @@ Module TestDb
         Return c
     End Function
 
-    ''' <summary>Runs act while every message box that opens is answered (Yes where offered); returns their captions.</summary>
-    Function Answering(ByVal act As Action) As List(Of String)
+    ''' <summary>
+    ''' Runs act while every message box that opens is answered (Yes where offered) and every file dialog is given
+    ''' file; returns the message boxes' captions.
+    ''' </summary>
+    Function Answering(ByVal act As Action, Optional ByVal file As String = Nothing) As List(Of String)
         Dim seen As New List(Of String)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
@@ -52,6 +55,10 @@ Module TestDb
                                    If f.GetType().Name = "MessageBoxForm" AndAlso f.DialogResult = DialogResult.None Then
                                        seen.Add(f.Text)
                                        f.DialogResult = If(f.Controls.OfType(Of Button).Any(Function(b) b.Text = "Yes"), DialogResult.Yes, DialogResult.OK)
+                                   ElseIf f.GetType().Name = "DialogForm" AndAlso f.Visible Then
+                                       Dim all As List(Of Control) = AllControls(f)
+                                       all.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = file
+                                       all.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save").PerformClick()
                                    End If
                                Next
                            End Sub
@@ -62,5 +69,14 @@ Module TestDb
             t.Stop()
         End Try
         Return seen
+    End Function
+
+    Private Function AllControls(ByVal c As Control) As List(Of Control)
+        Dim list As New List(Of Control)
+        For Each child As Control In c.Controls
+            list.Add(child)
+            list.AddRange(AllControls(child))
+        Next
+        Return list
     End Function
 End Module
