@@ -273,6 +273,8 @@ Public Class VoiceCallClass
             Else
                 ObjPBSignal(myno) = AppPath & "\Resources\Signal_strength_0.png"
             End If
+            ' PictureBox.Load reads the picture natively, so the path takes the system's separator.
+            ObjPBSignal(myno) = ObjPBSignal(myno).Replace("\", IO.Path.DirectorySeparatorChar)
             ' Each call costs at least 300 ms (100 in ExecuteCommand plus this sleep). The main
             ' loop calls it several times per pass.
             Thread.Sleep(200)
@@ -1499,6 +1501,8 @@ iiko:
         Dim sWAVEFMT As Short = 1
 
         Try
+            ' Each recording counts its own bytes from zero.
+            miSampleCount = 0
             'Initialise variables that we need to write with
             'WAV file information.
             RFF = "RIFF"
@@ -1832,7 +1836,7 @@ iiko:
     ''' the others, including the calltime with its space and slashes, are inserted as they are. Any
     ''' request error is swallowed, so a failed report never stops the call flow.
     ''' </summary>
-    Private Sub SendReply(ByVal msgid As Integer, ByVal callstatus As String, ByVal calltm As Integer, ByVal duration As Integer, ByVal callcom As Boolean, ByVal reason As String, ByVal detail As String, ByVal chnl As String, ByVal dtmf As Integer)
+    Private Sub SendReply(ByVal msgid As Integer, ByVal callstatus As String, ByVal calltm As Integer, ByVal duration As Integer, ByVal callcom As Boolean, ByVal reason As String, ByVal detail As String, ByVal chnl As String, ByVal dtmf As String)
         Dim calltime As String = Now.ToString("dd/MM/yyyy HH:mm")
         Dim callcomplete As String
         If callcom Then

@@ -53,6 +53,26 @@ Public Class frmStartVoiceCall
         cmbvol8.Text = 50
         cmbvol9.Text = 50
         cmbvol10.Text = 50
+        ShowChannels()
+    End Sub
+
+    ''' <summary>Shows the box of each channel that portsetting holds, with its port, sound card and device.</summary>
+    Public Sub ShowChannels()
+        For n As Integer = 1 To 10
+            Controls.Find("GroupBox" & n, True)(0).Visible = False
+        Next
+        com = New OleDb.OleDbCommand("select * from portsetting", con)
+        dr = com.ExecuteReader
+        While dr.Read
+            Dim n As String = Val(Mid(dr("channel"), 8))
+            If n >= 1 And n <= 10 Then
+                Controls.Find("GroupBox" & n, True)(0).Visible = True
+                Controls.Find("lblcom" & n, True)(0).Text = "COM Port : " & dr("comport")
+                Controls.Find("lblsound" & n, True)(0).Text = "Sound Card : " & dr("soundcard").ToString
+                Controls.Find("lbldetail" & n, True)(0).Text = dr("devicetype") & ", " & dr("inorout")
+            End If
+        End While
+        dr.Close()
     End Sub
 
     Private Sub cmdstop1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstop1.Click
@@ -270,7 +290,12 @@ Public Class frmStartVoiceCall
     Private Sub StartChannel(ByVal n As Integer, ByVal start As Button, ByVal [stop] As Button, ByVal vol As ComboBox)
         VoiceLog(n) = ""
         Voiceflag(n) = False
-        objVoiceCallClass(n) = New VoiceCallClass("Channel" & n, n, CInt(Val(vol.Text)))
+        Try
+            objVoiceCallClass(n) = New VoiceCallClass("Channel" & n, n, CInt(Val(vol.Text)))
+        Catch ex As Exception
+            MsgBox(ex.Message, , "Channel" & n)
+            Exit Sub
+        End Try
         thrVoiceCall(n) = New System.Threading.Thread(AddressOf objVoiceCallClass(n).PlayVoiceCall) With {.IsBackground = True}
         thrVoiceCall(n).Start()
         start.Enabled = False

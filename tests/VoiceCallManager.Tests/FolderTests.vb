@@ -29,7 +29,7 @@ Public Class FolderTests
         f.cmdsearch.PerformClick()
         Assert.Equal(1, f.lsvoutbox.Items.Count)
         Check(f.lsvoutbox, 0)
-        Answering(Sub() f.deletetool.PerformClick())
+        Assert.Equal({"Delete"}, Answering(Sub() f.deletetool.PerformClick()))
         Assert.Equal({"1"}, Rows("select autono from outbox"))
         f.Close()
         ObjMDI.Hide()

@@ -1,0 +1,94 @@
+Imports System.IO
+Imports System.Net
+Imports System.Threading
+Imports VoiceCallManager
+Imports VoiceCallManager.SMS.Decoder
+Imports Xunit
+
+''' <summary>Outgoing calls on Channel1 over the modem stand-in (a pty made by socat; the test run preloads its shim).</summary>
+<Collection("database")>
+Public Class EngineTests
+    Private modem As Process
+    Private dir As String
+
+    ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
+    Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "") As VoiceCallClass
+        dir = TestDb.Open()
+        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        Dim link As String = Path.Combine(dir, "tty")
+        modem = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & root & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log""")
+        For i As Integer = 1 To 50
+            If File.Exists(link) Then Exit For
+            Thread.Sleep(100)
+        Next
+        Exec("insert into portsetting values('Channel1',?,'',?,'OutGoing')", link, type)
+        Exec("insert into settings values(3,'','',30,10,False,60,2000)")
+        Exec("insert into smssettings values('Default','Thank you')")
+        Exec("insert into replytable values(?)", reply)
+        Exec("insert into outbox values(1,?,'Ann','/tmp/none.wav','Any',?,1,?)", number, CStr(Now), msgid)
+        VoiceLog(1) = ""
+        Voiceflag(1) = False
+        Dim v As New VoiceCallClass("Channel1", 1, 50)
+        Dim t As New Thread(AddressOf v.PlayVoiceCall) With {.IsBackground = True}
+        t.Start()
+        Return v
+    End Function
+
+    Private Function WaitFor(ByVal sql As String) As List(Of String)
+        For i As Integer = 1 To 150
+            Dim r As List(Of String) = Rows(sql)
+            If r.Count > 0 Then Return r
+            Thread.Sleep(100)
+        Next
+        Return Rows(sql)
+    End Function
+
+    Private Sub [Stop]()
+        Voiceflag(1) = True
+        modem.Kill()
+        ' The call window of later tests would load this channel's signal picture from this test's folder.
+        ObjPBSignal(1) = ""
+    End Sub
+
+    <Fact>
+    Public Sub AnAnsweredCallIsASuccessWithItsSmsReplyUrlAndSignal()
+        Dim listener As New HttpListener
+        listener.Prefixes.Add("http://127.0.0.1:18431/")
+        listener.Start()
+        Dim asked As IAsyncResult = listener.BeginGetContext(Nothing, Nothing)
+        StartChannel("BSNL 3G", "9000000001", 7, "http://127.0.0.1:18431/r?id=<msgid>&s=<callstatus>&d=<dtmf>")
+        Assert.Equal({"9000000001|Ann|Channel1"}, WaitFor("select mobileno,personname,processbychannel from success"))
+        Assert.Empty(Rows("select * from outbox"))
+        Assert.EndsWith("Signal_strength_3.png", ObjPBSignal(1))
+        Assert.True(asked.AsyncWaitHandle.WaitOne(20000))
+        Assert.Equal("/r?id=7&s=Success&d=", listener.EndGetContext(asked).Request.RawUrl)
+        listener.Close()
+        For i As Integer = 1 To 100
+            If File.Exists(Path.Combine(dir, "modem.log")) Then Exit For
+            Thread.Sleep(200)
+        Next
+        Dim pdu As String = File.ReadAllLines(Path.Combine(dir, "modem.log"))(0).Substring(4)
+        Assert.Equal("Thank you", PDUDecoder.Decode(pdu).Text)
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub BusyAndUnansweredNumbersFail()
+        StartChannel("BSNL 3G", "9000000005")
+        Assert.Equal({"9000000005|+CEER: User busy"}, WaitFor("select mobileno,detail from fail").Select(Function(r) r.Replace(vbCrLf, "").Replace("OK", "")).Select(Function(r) r.Trim()))
+        [Stop]()
+        StartChannel("BSNL 3G", "9000000006")
+        Assert.Single(WaitFor("select * from fail where mobileno='9000000006'"))
+        Assert.Empty(Rows("select * from outbox"))
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub AnUnknownDeviceTypeLeavesTheCallQueued()
+        StartChannel("Some Phone", "9000000001")
+        Thread.Sleep(4000)
+        Assert.Contains("Value cannot be null", VoiceLog(1))
+        Assert.Single(Rows("select * from outbox"))
+        [Stop]()
+    End Sub
+End Class
