@@ -25,7 +25,9 @@ Public Class EngineTests
         Exec("insert into settings values(3,'','',30,10,False,60,2000)")
         Exec("insert into smssettings values('Default','Thank you')")
         Exec("insert into replytable values(?)", reply)
-        Exec("insert into outbox values(1,?,'Ann','/tmp/none.wav','Any',?,1,?)", number, CStr(Now), msgid)
+        Dim play As String = Path.Combine(dir, "play.wav")
+        Process.Start("sox", "-n -r 8000 -c 1 " & play & " synth 2 sine 440").WaitForExit()
+        Exec("insert into outbox values(1,?,'Ann',?,'Any',?,1,?)", number, play, CStr(Now), msgid)
         VoiceLog(1) = ""
         Voiceflag(1) = False
         Dim v As New VoiceCallClass("Channel1", 1, 50)
