@@ -1287,12 +1287,11 @@ iiko:
                                     AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
 
                                     tcom2.ExecuteNonQuery()
-                                    ' Recipients are the contactmaster rows whose groupname equals
-                                    ' the caller's number. Each gets an outbox row that plays the
+                                    ' Recipients are the contacts of the caller's group. Each gets an outbox row that plays the
                                     ' recording on forwardchannel at forwardprior, with messageid
                                     ' 0.
                                     tcom1 = New OleDbCommand("select * from contactmaster where groupname=? ", tcon1)
-                                    tcom1.Parameters.AddWithValue("@groupname", mobileno)
+                                    tcom1.Parameters.AddWithValue("@groupname", group)
                                     tdr1 = tcom1.ExecuteReader
                                     While tdr1.Read
                                         If oauto = -1 Then

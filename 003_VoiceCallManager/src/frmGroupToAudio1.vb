@@ -15,6 +15,8 @@ Public Class frmGroupToAudio1
   Dim excelf As String
   Dim strvoice As String
   Dim Svoice As SpeechLib.SpVoice
+  ''' <summary>The table of this screen's rows; frmGroupToAudio shows groupaudiofile with the same code.</summary>
+  Protected tbl As String = "groupselectionfile"
   Dim Token As SpeechLib.ISpeechObjectToken
   Dim svsf As SpeechLib.SpeechVoiceSpeakFlags
   Dim sw As StreamReader
@@ -90,7 +92,7 @@ Public Class frmGroupToAudio1
       PanelTextF1.Location = New Point(123, 108)
     End If
   End Sub
-  Private Sub ClearFields()
+  Protected Overridable Sub ClearFields()
     cmbgroup.Text = ""
     cmbdtmf.Text = ""
     txtaudio1.Clear()
@@ -117,7 +119,7 @@ Public Class frmGroupToAudio1
       first = True
       lsvgraudio.View = View.Details
       lsvgraudio.Clear()
-      com = New OleDb.OleDbCommand("select * from groupselectionfile order by groupname", con)
+      com = New OleDb.OleDbCommand("select * from " & tbl & " order by groupname", con)
       dr = com.ExecuteReader
       ' This blank 50-px column carries the checkbox, which shifts every table field to SubItems
       ' index i+1.
@@ -260,7 +262,7 @@ Public Class frmGroupToAudio1
           ' table's first two fields.
           gr = li.SubItems(1).Text
           dno = li.SubItems(2).Text
-          com = New OleDb.OleDbCommand("delete from groupselectionfile where groupname='" & Rep(gr) & "' and DTMFEntry=" & dno & " ", con)
+          com = New OleDb.OleDbCommand("delete from " & tbl & " where groupname='" & Rep(gr) & "' and DTMFEntry=" & dno & " ", con)
           com.ExecuteNonQuery()
           ClearFields()
         Next
@@ -282,7 +284,7 @@ Public Class frmGroupToAudio1
     Label1.Focus()
   End Sub
   Private Sub CheckAlready()
-    com = New OleDb.OleDbCommand("select * from groupselectionfile where groupname=? and dtmfentry=? ", con)
+    com = New OleDb.OleDbCommand("select * from " & tbl & " where groupname=? and dtmfentry=? ", con)
     com.Parameters.AddWithValue("?", cmbgroup.Text)
     ' CInt throws on typed non-numeric text. The Try in savetool1_Click catches it.
     com.Parameters.AddWithValue("?", CInt(cmbdtmf.Text))
@@ -412,14 +414,14 @@ Public Class frmGroupToAudio1
         If exist = False Then
           ' With no column list, the values must follow the table's column order: group, DTMF
           ' entry, audio path.
-          com = New OleDb.OleDbCommand("insert into groupselectionfile values(?,?,?)", con)
+          com = New OleDb.OleDbCommand("insert into " & tbl & " values(?,?,?)", con)
           com.Parameters.AddWithValue("?", cmbgroup.Text)
           com.Parameters.AddWithValue("?", Val(cmbdtmf.Text))
           com.Parameters.AddWithValue("?", audiofile)
           com.ExecuteNonQuery()
         End If
       Else
-        com = New OleDb.OleDbCommand("update groupaudiofile set audiofile=?,dtmfentry=? where groupname=? ", con)
+        com = New OleDb.OleDbCommand("update " & tbl & " set audiofile=?,dtmfentry=? where groupname=? ", con)
         com.Parameters.AddWithValue("?", audiofile)
         com.Parameters.AddWithValue("?", Val(cmbdtmf.Text))
         com.Parameters.AddWithValue("?", cmbgroup.Text)
@@ -518,7 +520,7 @@ Public Class frmGroupToAudio1
   Private Sub WriteText()
     Dim file As New System.IO.StreamWriter(filename)
     file.WriteLine("Group Name,DTMF Entry,Audio File")
-    com = New OleDb.OleDbCommand("select GroupName,DtmfEntry,AudioFile  from GroupAudioFile order by groupname", con)
+    com = New OleDb.OleDbCommand("select GroupName,DtmfEntry,AudioFile  from " & tbl & " order by groupname", con)
     dr = com.ExecuteReader
     Do While dr.Read
       For i = 0 To dr.FieldCount - 1
@@ -559,16 +561,16 @@ Public Class frmGroupToAudio1
     xlApp = New Microsoft.Office.Interop.Excel.Application
     xlWorkBook = xlApp.Workbooks.Open(filename)
     xlWorkSheet = xlWorkBook.ActiveSheet
-    com = New OleDb.OleDbCommand("select GroupName,,DtmfEntryAudioFile  from GroupSelectionFile order by groupname", con)
+    com = New OleDb.OleDbCommand("select GroupName,DtmfEntry,AudioFile  from " & tbl & " order by groupname", con)
     dr = com.ExecuteReader
     ' Data starts at row 2.
     Dim k As Int32 = 2
     Dim l As Int32
     Dim C As Int32
     Do While dr.Read
-      ' 65 is the character code of "A", so C = 0 and 1 write columns A and B.
+      ' 65 is the character code of "A", so C = 0 to 2 write columns A to C.
       l = 65
-      For C = 0 To 1
+      For C = 0 To 2
         xlWorkSheet.Range(Chr(l) & k).Value = dr(C)
         l = l + 1
       Next

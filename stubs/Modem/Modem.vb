@@ -67,8 +67,13 @@ Module Modem
     Private Sub Send(ByVal text As String)
         SyncLock Gate
             Dim bytes As Byte() = Encoding.ASCII.GetBytes(text)
-            Out.Write(bytes, 0, bytes.Length)
-            Out.Flush()
+            Try
+                Out.Write(bytes, 0, bytes.Length)
+                Out.Flush()
+            Catch ex As IOException
+                ' The line was closed (socat ended): the modem is switched off.
+                Environment.Exit(0)
+            End Try
         End SyncLock
     End Sub
 

@@ -12,22 +12,27 @@ Public Class EngineTests
     Private dir As String
 
     ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
-    Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "") As VoiceCallClass
+    Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "", Optional ByVal caller As String = "", Optional ByVal setup As Action(Of String) = Nothing) As VoiceCallClass
         dir = TestDb.Open()
         Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
         Dim link As String = Path.Combine(dir, "tty")
-        modem = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & root & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log""")
+        modem = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & root & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log " & caller & " 3""")
         For i As Integer = 1 To 50
             If File.Exists(link) Then Exit For
             Thread.Sleep(100)
         Next
-        Exec("insert into portsetting values('Channel1',?,'',?,'OutGoing')", link, type)
-        Exec("insert into settings values(3,'','',30,10,False,60,2000)")
+        Exec("insert into portsetting values('Channel1',?,'',?,?)", link, type, If(caller = "", "OutGoing", "InComing"))
+        Exec("insert into settings values(3,'','',30,1,False,60,2000)")
         Exec("insert into smssettings values('Default','Thank you')")
         Exec("insert into replytable values(?)", reply)
         Dim play As String = Path.Combine(dir, "play.wav")
         Process.Start("sox", "-n -r 8000 -c 1 " & play & " synth 2 sine 440").WaitForExit()
-        Exec("insert into outbox values(1,?,'Ann',?,'Any',?,1,?)", number, play, CStr(Now), msgid)
+        If caller = "" Then Exec("insert into outbox values(1,?,'Ann',?,'Any',?,1,?)", number, play, CStr(Now), msgid)
+        Exec("insert into contactmaster values('Ann','Lee','9000000001','G',True)")
+        Exec("insert into contactmaster values('Bob','Ray','9000000002','G',True)")
+        Directory.CreateDirectory(Path.Combine(dir, "DTMFFiles"))
+        Directory.CreateDirectory(Path.Combine(dir, "RecordedFiles"))
+        If setup IsNot Nothing Then setup(play)
         VoiceLog(1) = ""
         Voiceflag(1) = False
         Dim v As New VoiceCallClass("Channel1", 1, 50)
@@ -91,6 +96,24 @@ Public Class EngineTests
         Thread.Sleep(4000)
         Assert.Contains("Value cannot be null", VoiceLog(1))
         Assert.Single(Rows("select * from outbox"))
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub AnIncomingCallFromAGroupWithAutoReplyAudioIsAnsweredAndLogged()
+        StartChannel("BSNL 3G", "", caller:="+919000000001", setup:=Sub(play) Exec("insert into groupaudiofile values('G',0,?)", play))
+        Assert.Equal({"9000000001|Channel1|AutoReply"}, WaitFor("select mobileno,channel,type from inbox"))
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub AnIncomingCallToAForwardGroupIsRecordedAndQueuedToTheGroup()
+        StartChannel("BSNL 3G", "", caller:="+919000000001", setup:=Sub(play) Exec("insert into forwardgroup values('G',?,'Any',4)", play))
+        Assert.Equal({"9000000001|Forwarder"}, WaitFor("select mobileno,type from inbox"))
+        Dim queued As List(Of String) = WaitFor("select mobileno,channel,priority from outbox order by mobileno")
+        Assert.Equal({"9000000001|Any|4", "9000000002|Any|4"}, queued)
+        Dim recording As String = Rows("select audiopath from outbox")(0)
+        Assert.True(File.Exists(recording.Replace("\", "/")))
         [Stop]()
     End Sub
 End Class
