@@ -9,6 +9,7 @@ Imports Xunit
 <Collection("database")>
 Public Class EngineTests
     Private modem As Process
+    Private channel As Thread
     Private dir As String
 
     ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
@@ -36,8 +37,8 @@ Public Class EngineTests
         VoiceLog(1) = ""
         Voiceflag(1) = False
         Dim v As New VoiceCallClass("Channel1", 1, 50)
-        Dim t As New Thread(AddressOf v.PlayVoiceCall) With {.IsBackground = True}
-        t.Start()
+        channel = New Thread(AddressOf v.PlayVoiceCall) With {.IsBackground = True}
+        channel.Start()
         Return v
     End Function
 
@@ -114,6 +115,14 @@ Public Class EngineTests
         Assert.Equal({"9000000001|Any|4", "9000000002|Any|4"}, queued)
         Dim recording As String = Rows("select audiopath from outbox")(0)
         Assert.True(File.Exists(recording.Replace("\", "/")))
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub ACallerWithNeitherAutoReplyNorForwardIsHungUp()
+        StartChannel("BSNL 3G", "", caller:="+919000000001")
+        Assert.True(channel.Join(15000))
+        Assert.Empty(Rows("select * from inbox"))
         [Stop]()
     End Sub
 End Class
