@@ -4,6 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")"
 dotnet build VoiceCallManager.slnx -nologo -v q
 stubs/Modem/modem.sh shim
+stubs/Hub/hosts.sh
 runner=~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 status=0
 shim="$PWD/stubs/Modem/bin/modem-shim.so"

@@ -217,7 +217,7 @@ A:                  Next
             Catch ex As Exception
                 If fOutFlag = True Then Exit Sub
             End Try
-        Loop
+        Loop Until fOutFlag
 
     End Sub
     Public Sub CheckMobile()

@@ -177,22 +177,22 @@ Partial Public Class frmOutboxWeb
         End If
         dr1.Close()
 
-        com = New OleDbCommand("select * from weboutbox where autono=2", con)
-        dr = com.ExecuteReader
-        If dr.Read Then
+        com1 = New OleDbCommand("select * from weboutbox where autono=2", con)
+        dr1 = com1.ExecuteReader
+        If dr1.Read Then
             chk2.Checked = True
             Me.Panel2.Show()
-            txtmobid2.Text = dr("mobiledeviceid")
-            txtuser2.Text = dr("username")
-            txtpass2.Text = dr("password")
-            txtfetch2.Text = dr("fetchsize")
-            txtmaxqsize2.Text = dr("queuesize")
-            txtwebdelay2.Text = dr("webdelay")
-            txtqdelay2.Text = dr("queuedelay")
-            cmbchannel2.Text = dr("channel")
-            cmbpriority2.Text = dr("priority")
+            txtmobid2.Text = dr1("mobiledeviceid")
+            txtuser2.Text = dr1("username")
+            txtpass2.Text = dr1("password")
+            txtfetch2.Text = dr1("fetchsize")
+            txtmaxqsize2.Text = dr1("queuesize")
+            txtwebdelay2.Text = dr1("webdelay")
+            txtqdelay2.Text = dr1("queuedelay")
+            cmbchannel2.Text = dr1("channel")
+            cmbpriority2.Text = dr1("priority")
         End If
-        dr.Close()
+        dr1.Close()
 
         com1 = New OleDbCommand("select * from weboutbox where autono=3", con)
         dr1 = com1.ExecuteReader
@@ -211,22 +211,22 @@ Partial Public Class frmOutboxWeb
         End If
         dr1.Close()
 
-        com = New OleDbCommand("select * from weboutbox where autono=4", con)
-        dr = com.ExecuteReader
-        If dr.Read Then
+        com1 = New OleDbCommand("select * from weboutbox where autono=4", con)
+        dr1 = com1.ExecuteReader
+        If dr1.Read Then
             chk4.Checked = True
             Me.Panel4.Show()
-            txtmobid4.Text = dr("mobiledeviceid")
-            txtuser4.Text = dr("username")
-            txtpass4.Text = dr("password")
-            txtfetch4.Text = dr("fetchsize")
-            txtmaxqsize4.Text = dr("queuesize")
-            txtwebdelay4.Text = dr("webdelay")
-            txtqdelay4.Text = dr("queuedelay")
-            cmbchannel4.Text = dr("channel")
-            cmbpriority4.Text = dr("priority")
+            txtmobid4.Text = dr1("mobiledeviceid")
+            txtuser4.Text = dr1("username")
+            txtpass4.Text = dr1("password")
+            txtfetch4.Text = dr1("fetchsize")
+            txtmaxqsize4.Text = dr1("queuesize")
+            txtwebdelay4.Text = dr1("webdelay")
+            txtqdelay4.Text = dr1("queuedelay")
+            cmbchannel4.Text = dr1("channel")
+            cmbpriority4.Text = dr1("priority")
         End If
-        dr.Close()
+        dr1.Close()
 
 
         com1 = New OleDbCommand("select * from weboutbox where autono=5", con)
@@ -246,22 +246,22 @@ Partial Public Class frmOutboxWeb
         End If
         dr1.Close()
 
-        com = New OleDbCommand("select * from weboutbox where autono=6", con)
-        dr = com.ExecuteReader
-        If dr.Read Then
+        com1 = New OleDbCommand("select * from weboutbox where autono=6", con)
+        dr1 = com1.ExecuteReader
+        If dr1.Read Then
             chk6.Checked = True
             Me.Panel6.Show()
-            txtmobid6.Text = dr("mobiledeviceid")
-            txtuser6.Text = dr("username")
-            txtpass6.Text = dr("password")
-            txtfetch6.Text = dr("fetchsize")
-            txtmaxqsize6.Text = dr("queuesize")
-            txtwebdelay6.Text = dr("webdelay")
-            txtqdelay6.Text = dr("queuedelay")
-            cmbchannel6.Text = dr("channel")
-            cmbpriority6.Text = dr("priority")
+            txtmobid6.Text = dr1("mobiledeviceid")
+            txtuser6.Text = dr1("username")
+            txtpass6.Text = dr1("password")
+            txtfetch6.Text = dr1("fetchsize")
+            txtmaxqsize6.Text = dr1("queuesize")
+            txtwebdelay6.Text = dr1("webdelay")
+            txtqdelay6.Text = dr1("queuedelay")
+            cmbchannel6.Text = dr1("channel")
+            cmbpriority6.Text = dr1("priority")
         End If
-        dr.Close()
+        dr1.Close()
 
         com1 = New OleDbCommand("select * from weboutbox where autono=7", con)
         dr1 = com1.ExecuteReader
@@ -280,22 +280,22 @@ Partial Public Class frmOutboxWeb
         End If
         dr1.Close()
 
-        com = New OleDbCommand("select * from weboutbox where autono=8", con)
-        dr = com.ExecuteReader
-        If dr.Read Then
+        com1 = New OleDbCommand("select * from weboutbox where autono=8", con)
+        dr1 = com1.ExecuteReader
+        If dr1.Read Then
             chk8.Checked = True
             Me.Panel8.Show()
-            txtmobid8.Text = dr("mobiledeviceid")
-            txtuser8.Text = dr("username")
-            txtpass8.Text = dr("password")
-            txtfetch8.Text = dr("fetchsize")
-            txtmaxqsize8.Text = dr("queuesize")
-            txtwebdelay8.Text = dr("webdelay")
-            txtqdelay8.Text = dr("queuedelay")
-            cmbchannel8.Text = dr("channel")
-            cmbpriority8.Text = dr("priority")
+            txtmobid8.Text = dr1("mobiledeviceid")
+            txtuser8.Text = dr1("username")
+            txtpass8.Text = dr1("password")
+            txtfetch8.Text = dr1("fetchsize")
+            txtmaxqsize8.Text = dr1("queuesize")
+            txtwebdelay8.Text = dr1("webdelay")
+            txtqdelay8.Text = dr1("queuedelay")
+            cmbchannel8.Text = dr1("channel")
+            cmbpriority8.Text = dr1("priority")
         End If
-        dr.Close()
+        dr1.Close()
 
         com1 = New OleDbCommand("select * from weboutbox where autono=9", con)
         dr1 = com1.ExecuteReader
@@ -314,22 +314,22 @@ Partial Public Class frmOutboxWeb
         End If
         dr1.Close()
 
-        com = New OleDbCommand("select * from weboutbox where autono=10", con)
-        dr = com.ExecuteReader
-        If dr.Read Then
+        com1 = New OleDbCommand("select * from weboutbox where autono=10", con)
+        dr1 = com1.ExecuteReader
+        If dr1.Read Then
             chk10.Checked = True
             Me.Panel10.Show()
-            txtmobid10.Text = dr("mobiledeviceid")
-            txtuser10.Text = dr("username")
-            txtpass10.Text = dr("password")
-            txtfetch10.Text = dr("fetchsize")
-            txtmaxqsize10.Text = dr("queuesize")
-            txtwebdelay10.Text = dr("webdelay")
-            txtqdelay10.Text = dr("queuedelay")
-            cmbchannel10.Text = dr("channel")
-            cmbpriority10.Text = dr("priority")
+            txtmobid10.Text = dr1("mobiledeviceid")
+            txtuser10.Text = dr1("username")
+            txtpass10.Text = dr1("password")
+            txtfetch10.Text = dr1("fetchsize")
+            txtmaxqsize10.Text = dr1("queuesize")
+            txtwebdelay10.Text = dr1("webdelay")
+            txtqdelay10.Text = dr1("queuedelay")
+            cmbchannel10.Text = dr1("channel")
+            cmbpriority10.Text = dr1("priority")
         End If
-        dr.Close()
+        dr1.Close()
 
     End Sub
     Private Sub FillChannel()
@@ -766,6 +766,20 @@ Partial Public Class frmOutboxWeb
         WebReadFlag = True
         cmdstartread.Enabled = True
         cmdstopread.Enabled = False
+    End Sub
+
+    ''' <summary>Starts a reader for each checked slot over its saved settings: the mirror of cmdstopread_Click.</summary>
+    Public Sub cmdstartread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartread.Click
+        WebReadFlag = False
+        For n As Integer = 1 To 10
+            If CType(Controls.Find("chk" & n, True)(0), CheckBox).Checked Then
+                objWebRead(n) = New WebRead(n, Controls.Find("cmbchannel" & n, True)(0).Text, CInt(Val(Controls.Find("cmbpriority" & n, True)(0).Text)))
+                thrWebRead(n) = New System.Threading.Thread(AddressOf objWebRead(n).ReadData) With {.IsBackground = True}
+                thrWebRead(n).Start()
+            End If
+        Next
+        cmdstartread.Enabled = False
+        cmdstopread.Enabled = True
     End Sub
 
 

@@ -1,5 +1,5 @@
 ' Stand-in for SAPI's SpeechLib (the Windows text-to-speech automation library), which cannot be had here.
-' Voices are espeak-ng's; Speak renders the text with espeak-ng and converts it with sox into the WAV format
+' Voices are espeak-ng's English ones; Speak renders the text with espeak-ng and converts it with sox into the WAV format
 ' that the stream's Format.Type names (SAPI's numbering 4..39), the same samples for the same text.
 Imports System.Collections
 Imports System.Diagnostics
@@ -44,7 +44,7 @@ Namespace SpeechLib
 
     Public Class ISpeechObjectTokens
         Implements IEnumerable
-        ''' <summary>espeak-ng's voices, asked for once.</summary>
+        ''' <summary>espeak-ng's English voices, asked for once.</summary>
         Private Shared ReadOnly voices As New Lazy(Of List(Of ISpeechObjectToken))(AddressOf ReadVoices)
         Private ReadOnly tokens As List(Of ISpeechObjectToken) = voices.Value
 
@@ -53,7 +53,8 @@ Namespace SpeechLib
             ' espeak-ng --voices prints: Pty Language Age/Gender VoiceName File Other...
             For Each line As String In SpVoice.Run("espeak-ng", "--voices").Split(ChrW(10)).Skip(1)
                 Dim f As String() = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
-                If f.Length >= 4 Then list.Add(New SpObjectToken(f(3), f(1)))
+                ' A Windows machine has a few voices, and the program keeps at most eleven: the English ones.
+                If f.Length >= 4 AndAlso f(1).StartsWith("en") Then list.Add(New SpObjectToken(f(3), f(1)))
             Next
             Return list
         End Function
