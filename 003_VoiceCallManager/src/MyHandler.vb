@@ -334,7 +334,7 @@ Public Class MyHandler
                                             Else
                                                 l = l + 1
                                             End If
-                                            com = New OleDbCommand("insert into schedule values(" & l & ",'" & Rep(strmobile) & "','" & Rep(vfilename) & "','Channel1',?,?,?,'UnProcessed') ", con)
+                                            com = New OleDbCommand("insert into schedule values(" & l & ",'" & Rep(strmobile) & "',' ','" & Rep(vfilename) & "','Channel1',?,?,?,'UnProcessed') ", con)
                                             com.Parameters.AddWithValue("@priority", priority)
                                             com.Parameters.AddWithValue("@date", If(datee, ""))
                                             com.Parameters.AddWithValue("@time", If(tim, ""))
@@ -351,7 +351,7 @@ Public Class MyHandler
                                             l = l + 1
                                         End If
 
-                                        com = New OleDbCommand("insert into schedule values(" & l & ",'" & Rep(strmobile) & "','" & Rep(vfilename) & "','Channel1',?,?,?,'UnProcessed') ", con)
+                                        com = New OleDbCommand("insert into schedule values(" & l & ",'" & Rep(strmobile) & "',' ','" & Rep(vfilename) & "','Channel1',?,?,?,'UnProcessed') ", con)
                                         com.Parameters.AddWithValue("@priority", priority)
                                         com.Parameters.AddWithValue("@date", If(datee, ""))
                                         com.Parameters.AddWithValue("@time", If(tim, ""))
