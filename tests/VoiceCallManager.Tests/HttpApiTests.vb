@@ -54,7 +54,7 @@ Public Class HttpApiTests
             Assert.Equal("Your Validity is Expired", ask("/SendVoiceCall?username=old&password=p&mobileno=1" & audio))
             Assert.Equal({"False"}, Rows("select checkactive from UserManagement where username='old'"))
             Assert.Equal("Incomplete Parameter.", ask("/SendVoiceCall?username=u&password=p" & audio))
-            Assert.Equal("Invalid File.", ask("/SendVoiceCall?username=u&password=p&mobileno=1&typeofcall=audio&voice=http://127.0.0.1:18432/none.wav"))
+            Assert.Equal("Invalid File.", ask("/SendVoiceCall?username=u&password=p&mobileno=1&typeofcall=audio&voice=http://127.0.0.1:18432/" & Guid.NewGuid().ToString("N") & ".wav"))
         Finally
             f.btnStop.PerformClick()
             files.Close()
