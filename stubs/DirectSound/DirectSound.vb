@@ -64,10 +64,11 @@ Namespace Microsoft.DirectX.DirectSound
             running = False
         End Sub
 
-        ''' <summary>Bytes captured since Start.</summary>
+        ''' <summary>Bytes captured since Start, delivered an eighth of a second at a time (the program's notification size).</summary>
         Private Function Total() As Long
             If Not running Then Return 0
-            Return CLng((DateTime.Now - started).TotalSeconds * format.AverageBytesPerSecond) \ Math.Max(1, format.BlockAlign) * Math.Max(1, format.BlockAlign)
+            Dim [step] As Integer = Math.Max(1, format.AverageBytesPerSecond \ 8 \ Math.Max(1, format.BlockAlign)) * Math.Max(1, format.BlockAlign)
+            Return (CLng((DateTime.Now - started).TotalSeconds * format.AverageBytesPerSecond) \ [step]) * [step]
         End Function
 
         Public Sub GetCurrentPosition(ByRef capturePosition As Integer, ByRef readPosition As Integer)

@@ -13,7 +13,7 @@ Public Class EngineTests
     Private dir As String
 
     ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
-    Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "", Optional ByVal caller As String = "", Optional ByVal setup As Action(Of String) = Nothing) As VoiceCallClass
+    Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "", Optional ByVal caller As String = "", Optional ByVal setup As Action(Of String) = Nothing, Optional ByVal keys As String = Nothing) As VoiceCallClass
         dir = TestDb.Open()
         Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
         Dim link As String = Path.Combine(dir, "tty")
@@ -23,11 +23,12 @@ Public Class EngineTests
             Thread.Sleep(100)
         Next
         Exec("insert into portsetting values('Channel1',?,'',?,?)", link, type, If(caller = "", "OutGoing", "InComing"))
-        Exec("insert into settings values(3,'','',30,1,False,60,2000)")
+        Exec("insert into settings values(3,'','',30,1,?,60,2000)", keys IsNot Nothing)
+        Environment.SetEnvironmentVariable("VCM_CAPTURE_WAV", keys)
         Exec("insert into smssettings values('Default','Thank you')")
         Exec("insert into replytable values(?)", reply)
         Dim play As String = Path.Combine(dir, "play.wav")
-        Process.Start("sox", "-n -r 8000 -c 1 " & play & " synth 2 sine 440").WaitForExit()
+        Process.Start("sox", "-n -r 8000 -c 1 " & play & " synth 5 sine 440").WaitForExit()
         If caller = "" Then Exec("insert into outbox values(1,?,'Ann',?,'Any',?,1,?)", number, play, CStr(Now), msgid)
         Exec("insert into contactmaster values('Ann','Lee','9000000001','G',True)")
         Exec("insert into contactmaster values('Bob','Ray','9000000002','G',True)")
@@ -40,6 +41,13 @@ Public Class EngineTests
         channel = New Thread(AddressOf v.PlayVoiceCall) With {.IsBackground = True}
         channel.Start()
         Return v
+    End Function
+
+    ''' <summary>A capture in which the caller keys 1 (its two tones) after the given seconds.</summary>
+    Private Shared Function KeysOne(ByVal after As String) As String
+        Dim keys As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".wav")
+        Process.Start("sox", "-n -r 11025 -b 8 -c 1 " & keys & " synth 0.8 sine 697 sine 1209 remix 1,2 pad " & after & " 3").WaitForExit()
+        Return keys
     End Function
 
     Private Function WaitFor(ByVal sql As String) As List(Of String)
@@ -81,6 +89,13 @@ Public Class EngineTests
     End Sub
 
     <Fact>
+    Public Sub DtmfKeyedDuringTheCallReachesDtmfEntry()
+        StartChannel("BSNL 3G", "9000000001", keys:=KeysOne("2.5"))
+        Assert.Equal({"9000000001|1"}, WaitFor("select mobileno,dtmfentry from success"))
+        [Stop]()
+    End Sub
+
+    <Fact>
     Public Sub BusyAndUnansweredNumbersFail()
         StartChannel("BSNL 3G", "9000000005")
         Assert.Equal({"9000000005|+CEER: User busy"}, WaitFor("select mobileno,detail from fail").Select(Function(r) r.Replace(vbCrLf, "").Replace("OK", "")).Select(Function(r) r.Trim()))
@@ -104,6 +119,17 @@ Public Class EngineTests
     Public Sub AnIncomingCallFromAGroupWithAutoReplyAudioIsAnsweredAndLogged()
         StartChannel("BSNL 3G", "", caller:="+919000000001", setup:=Sub(play) Exec("insert into groupaudiofile values('G',0,?)", play))
         Assert.Equal({"9000000001|Channel1|AutoReply"}, WaitFor("select mobileno,channel,type from inbox"))
+        [Stop]()
+    End Sub
+
+    <Fact>
+    Public Sub AKeyedDigitOnAnAutoReplyPlaysTheGroupsSelectionAudio()
+        StartChannel("BSNL 3G", "", caller:="+919000000001", keys:=KeysOne("0.5"), setup:=Sub(play)
+                                                                                       Exec("insert into groupaudiofile values('G',0,?)", play)
+                                                                                       Exec("insert into groupselectionfile values('G',1,'/tmp/one.wav')")
+                                                                                   End Sub)
+        Assert.Equal({"9000000001|AutoReply|1"}, WaitFor("select mobileno,type,dtmfentry from inbox"))
+        Assert.Contains("Playing File : /tmp/one.wav", VoiceLog(1))
         [Stop]()
     End Sub
 
