@@ -99,6 +99,18 @@ Module MainModule
     ''' <summary>The licence component, created by the splash; Register, UnRegister and Activate use it.</summary>
     Public Licence As Object
 
+    ''' <summary>ChannelStr: the channel names that portsetting holds, in order, separated by commas.</summary>
+    Public Sub ReadChannels()
+        Dim channels As New List(Of String)
+        com = New OleDbCommand("select channel from portsetting order by channel", con)
+        dr = com.ExecuteReader
+        While dr.Read
+            channels.Add(dr("channel"))
+        End While
+        dr.Close()
+        ChannelStr = String.Join(",", channels)
+    End Sub
+
     Public Sub Connect()
         Dim ss As String
         ' ConnectionString cannot be changed on an open connection, so any earlier connection is

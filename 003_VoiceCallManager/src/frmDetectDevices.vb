@@ -74,8 +74,7 @@ Public Class frmDetectDevices
                 com.ExecuteNonQuery()
             End If
         Next
-        channels.Sort()
-        ChannelStr = String.Join(",", channels)
+        ReadChannels()
         ObjMDI.StatusStrip.Items(0).Text = "Devices Saved."
         If ObjVoiceCall IsNot Nothing AndAlso Not ObjVoiceCall.IsDisposed Then ObjVoiceCall.ShowChannels()
         If sender Is cmdnext Then Close()

@@ -11,14 +11,7 @@ Public Class frmSplashScreen
         Licence = CreateObject("activelock1884.ActiveLock")
         Licence.SoftwareName = "VoiceCallManager"
         isRegisteredUser = Licence.RegisteredUser
-        Dim channels As New List(Of String)
-        com = New OleDb.OleDbCommand("select channel from portsetting order by channel", con)
-        dr = com.ExecuteReader
-        While dr.Read
-            channels.Add(dr("channel"))
-        End While
-        dr.Close()
-        ChannelStr = String.Join(",", channels)
+        ReadChannels()
         For i As Integer = 1 To 10
             VoiceLog(i) = ""
         Next

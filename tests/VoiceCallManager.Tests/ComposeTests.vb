@@ -9,14 +9,12 @@ Public Class ComposeTests
 
     ''' <summary>A database with a 16 kHz 16-bit mono profile "P", group Sales of Ann and Bob, and Compose open.</summary>
     Private Function Compose() As frmCompose
-        dir = TestDb.Open()
+        dir = OpenMain()
         ChannelStr = "Channel1"
         Exec("insert into voiceprofile values('P','English_(Great_Britain)',0,100,'16kHz 16 Bit Mono',18)")
         Exec("insert into groupmaster values('Sales',2)")
         Exec("insert into contactmaster values('Ann','Lee','9000000001','Sales',True)")
         Exec("insert into contactmaster values('Bob','Ray','9000000002','Sales',True)")
-        ObjMDI = New MDIParent
-        ObjMDI.Show()
         Dim f As New frmCompose With {.MdiParent = ObjMDI}
         f.Show()
         Return f
@@ -29,9 +27,7 @@ Public Class ComposeTests
 
     <Fact>
     Public Sub AVoiceProfileIsAddedWithItsFormatNumberAndEdited()
-        TestDb.Open()
-        ObjMDI = New MDIParent
-        ObjMDI.Show()
+        OpenMain()
         Dim f As New frmVoiceProfile With {.MdiParent = ObjMDI}
         f.Show()
         Assert.Contains("English_(Great_Britain)", f.cmbvoice.Items.Cast(Of Object).Select(Function(o) CStr(o)))

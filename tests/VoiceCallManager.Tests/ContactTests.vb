@@ -5,16 +5,9 @@ Imports Xunit
 
 <Collection("database")>
 Public Class ContactTests
-    Private Function Start() As String
-        Dim dir As String = TestDb.Open()
-        ObjMDI = New MDIParent
-        ObjMDI.Show()
-        Return dir
-    End Function
-
     <Fact>
     Public Sub AContactIsAddedEditedAndDeletedWithTheCaptionsKept()
-        Start()
+        OpenMain()
         Exec("insert into groupmaster values('Sales',0)")
         Dim f As New frmContact With {.MdiParent = ObjMDI}
         f.Show()
@@ -39,7 +32,7 @@ Public Class ContactTests
 
     <Fact>
     Public Sub ContactsImportFromCsvAndXlsxAndExportReadsBack()
-        Dim dir As String = Start()
+        Dim dir As String = OpenMain()
         File.WriteAllLines(Path.Combine(dir, "in.csv"), {"First Name,Last Name,Mobile No", "Ann,Lee,111", "Bob,Ray,222,extra"})
         Using g As New frmGroup
             g.TransferFile(Path.Combine(dir, "in.csv"), "", True)
@@ -53,7 +46,7 @@ Public Class ContactTests
 
     <Fact>
     Public Sub GroupImportStopsAtAShortLineAndExportsTheGroupAndDeleteKeepsContacts()
-        Dim dir As String = Start()
+        Dim dir As String = OpenMain()
         Exec("insert into groupmaster values('Sales',0)")
         Exec("insert into contactmaster values('Zed','','999','Other',True)")
         File.WriteAllLines(Path.Combine(dir, "in.txt"), {"First Name,Last Name,Mobile No", "Ann,Lee,111", "Bob,222", "Cy,Li,333"})

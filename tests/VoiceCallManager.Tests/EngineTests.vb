@@ -15,7 +15,7 @@ Public Class EngineTests
     ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
     Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "", Optional ByVal caller As String = "", Optional ByVal setup As Action(Of String) = Nothing, Optional ByVal keys As String = Nothing) As VoiceCallClass
         dir = TestDb.Open()
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        Dim root As String = TestDb.Root()
         Dim link As String = Path.Combine(dir, "tty")
         modem = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & root & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log " & caller & " 3""")
         For i As Integer = 1 To 50
@@ -50,14 +50,6 @@ Public Class EngineTests
         Return keys
     End Function
 
-    Private Function WaitFor(ByVal sql As String) As List(Of String)
-        For i As Integer = 1 To 150
-            Dim r As List(Of String) = Rows(sql)
-            If r.Count > 0 Then Return r
-            Thread.Sleep(100)
-        Next
-        Return Rows(sql)
-    End Function
 
     Private Sub [Stop]()
         Voiceflag(1) = True

@@ -14,13 +14,6 @@ Public Class FeederTests
         Return dir
     End Function
 
-    Private Shared Function WaitFor(ByVal sql As String, ByVal count As Integer) As List(Of String)
-        For i As Integer = 1 To 200
-            If Rows(sql).Count >= count Then Exit For
-            Thread.Sleep(100)
-        Next
-        Return Rows(sql)
-    End Function
 
     <Fact>
     Public Sub NumberFilesQueueAnAudioFileOrSpokenTextAndBadNamesGo()
@@ -76,7 +69,7 @@ Public Class FeederTests
         File.WriteAllText(audio & "b.wav", "")
         File.WriteAllLines(Path.Combine(hub, "accounts.txt"), {"u,p"})
         File.WriteAllLines(Path.Combine(hub, "u.jobs"), {"9000000001,9000000002|Hello from the web", "9000000003|b.wav"})
-        Dim root As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+        Dim root As String = TestDb.Root()
         Dim server As Process = Process.Start("mono", root & "/stubs/Hub/bin/Debug/net48/Hub.exe " & hub)
         Thread.Sleep(1500)
         Try

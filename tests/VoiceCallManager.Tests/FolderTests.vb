@@ -5,20 +5,13 @@ Imports Xunit
 
 <Collection("database")>
 Public Class FolderTests
-    Private Function Start() As String
-        Dim dir As String = TestDb.Open()
-        ObjMDI = New MDIParent
-        ObjMDI.Show()
-        Return dir
-    End Function
-
     Private Shared Sub Check(ByVal lsv As ListView, ByVal index As Integer)
         lsv.Items(index).Checked = True
     End Sub
 
     <Fact>
     Public Sub OutboxSearchNarrowsTheListAndDeleteRemovesTheCheckedRow()
-        Start()
+        OpenMain()
         Exec("insert into outbox values(1,'9000000001','Ann','a.wav','Channel1',?,1,0)", CStr(Now))
         Exec("insert into outbox values(2,'9111111111','Bob','b.wav','Channel2',?,2,0)", CStr(Now))
         Dim f As New frmOutbox With {.MdiParent = ObjMDI}
@@ -37,7 +30,7 @@ Public Class FolderTests
 
     <Fact>
     Public Sub SuccessAndFailResendACopyToOutboxAndFailExportsItsColumns()
-        Dim dir As String = Start()
+        Dim dir As String = OpenMain()
         Exec("insert into success values(1,'9000000001','Ann','a.wav','Any','Channel1',?,3,?,2,10,True,'CALL_END',' ',0,'1')", CStr(Now), CStr(Now))
         Exec("insert into fail values(1,'9222222222','Cy','c.wav','Any','Channel1',?,4,?,5,'BUSY',' ',0)", CStr(Now), CStr(Now))
         Dim s As New frmSent With {.MdiParent = ObjMDI}
@@ -64,7 +57,7 @@ Public Class FolderTests
 
     <Fact>
     Public Sub ScheduleRowsArePausedAndResumedAndOnlyDueUnpausedOnesMoveToOutbox()
-        Start()
+        OpenMain()
         Dim past As Date = Now.AddMinutes(-1), later As Date = Now.AddHours(1)
         For Each r As Object() In {New Object() {1, "9000000001", past}, New Object() {2, "9000000002", later}, New Object() {3, "9000000003", past}}
             Exec("insert into schedule values(?,?,'P','a.wav','Any',2,?,?,'UnProcessed')", r(0), r(1), CDate(r(2)).ToString("MM/dd/yyyy"), CDate(r(2)).ToString("HH:mm:ss"))

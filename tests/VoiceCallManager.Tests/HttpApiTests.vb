@@ -23,9 +23,7 @@ Public Class HttpApiTests
 
     <Fact>
     Public Sub SendAndScheduleCallsAndTheRefusals()
-        TestDb.Open()
-        ObjMDI = New MDIParent
-        ObjMDI.Show()
+        OpenMain()
         Exec("insert into voiceprofile values('P','English_(Great_Britain)',0,100,'8kHz 16 Bit Mono',6)")
         Exec("insert into UserManagement values('u','p','12/31/2099',5,True,2,' ','P')")
         Exec("insert into UserManagement values('old','p','01/01/2000',5,True,2,' ','P')")

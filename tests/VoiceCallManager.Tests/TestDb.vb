@@ -16,6 +16,14 @@ Module TestDb
         Return dir
     End Function
 
+    ''' <summary>A fresh database with the main window open on it, as the program starts.</summary>
+    Function OpenMain() As String
+        Dim dir As String = Open()
+        ObjMDI = New MDIParent
+        ObjMDI.Show()
+        Return dir
+    End Function
+
     Sub Exec(ByVal sql As String, ParamArray values() As Object)
         Command(sql, values).ExecuteNonQuery()
     End Sub
@@ -32,6 +40,20 @@ Module TestDb
         End While
         r.Close()
         Return list
+    End Function
+
+    ''' <summary>The rows of a query once it has at least count of them, or after 20 s whatever it has.</summary>
+    Function WaitFor(ByVal sql As String, Optional ByVal count As Integer = 1) As List(Of String)
+        For i As Integer = 1 To 200
+            If Rows(sql).Count >= count Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return Rows(sql)
+    End Function
+
+    ''' <summary>The repository's root folder (the tests run from tests/*/bin/Debug/net48).</summary>
+    Function Root() As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
     End Function
 
     ' The program's own OleDbCommand (the database stand-in compiled into it).
