@@ -84,7 +84,7 @@ Public Class frmStartVoiceCall
         Voiceflag(1) = True
         thrVoiceCall(1) = Nothing
         ' Only channel 1 has a signal picture box, so only this handler resets it.
-        PBSignal1.Load(AppPath & "\Resources\Signal_strength_0.png")
+        PBSignal1.Load((AppPath & "\Resources\Signal_strength_0.png").Replace("\", IO.Path.DirectorySeparatorChar))
     End Sub
 
     Private Sub cmdstop2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstop2.Click

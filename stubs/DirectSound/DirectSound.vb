@@ -44,7 +44,7 @@ Namespace Microsoft.DirectX.DirectSound
     Public Class CaptureBuffer
         Implements IDisposable
         Private ReadOnly size As Integer, format As WaveFormat, source As Byte()
-        Private started As DateTime, running As Boolean
+        Private started As DateTime, running As Boolean, stopped As Long
 
         Public Sub New(desc As CaptureBufferDescription, device As Capture)
             size = desc.BufferBytes : format = desc.Format
@@ -61,12 +61,15 @@ Namespace Microsoft.DirectX.DirectSound
         End Sub
 
         Public Sub [Stop]()
-            running = False
+            stopped = Total() : running = False
         End Sub
 
-        ''' <summary>Bytes captured since Start, delivered an eighth of a second at a time (the program's notification size).</summary>
+        ''' <summary>
+        ''' Bytes captured since Start, delivered an eighth of a second at a time (the program's notification size); after
+        ''' Stop, the count at Stop, as a real buffer keeps the position at which it stopped.
+        ''' </summary>
         Private Function Total() As Long
-            If Not running Then Return 0
+            If Not running Then Return stopped
             Dim [step] As Integer = Math.Max(1, format.AverageBytesPerSecond \ 8 \ Math.Max(1, format.BlockAlign)) * Math.Max(1, format.BlockAlign)
             Return (CLng((DateTime.Now - started).TotalSeconds * format.AverageBytesPerSecond) \ [step]) * [step]
         End Function

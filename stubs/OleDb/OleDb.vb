@@ -99,7 +99,9 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function ExecuteReader() As OleDbDataReader
-            Return New OleDbDataReader(Prepare().ExecuteReader())
+            Using c As SqliteCommand = Prepare()
+                Return New OleDbDataReader(c.ExecuteReader())
+            End Using
         End Function
 
         Public Function ExecuteNonQuery() As Integer
@@ -118,43 +120,59 @@ Namespace Global.System.Data.OleDb
         End Sub
     End Class
 
+    ''' <summary>
+    ''' Reads every row when the command runs and closes the SQLite statement at once: as under Jet, a reader left
+    ''' open holds no lock and no snapshot (an open SQLite statement would pin its connection to an old WAL snapshot).
+    ''' </summary>
     Public Class OleDbDataReader
         Implements IDisposable
-        Private ReadOnly inner As SqliteDataReader
+        Private ReadOnly names As New List(Of String), isBoolean As New List(Of Boolean), rows As New List(Of Object())
+        Private row As Integer = -1
 
         Friend Sub New(inner As SqliteDataReader)
-            Me.inner = inner
+            Using inner
+                For i As Integer = 0 To inner.FieldCount - 1
+                    names.Add(inner.GetName(i))
+                    isBoolean.Add(inner.GetDataTypeName(i).ToUpperInvariant() = "BOOLEAN")
+                Next
+                While inner.Read()
+                    Dim values(inner.FieldCount - 1) As Object
+                    inner.GetValues(values)
+                    rows.Add(values)
+                End While
+            End Using
         End Sub
 
         Public Function Read() As Boolean
-            Return inner.Read()
+            row += 1
+            Return row < rows.Count
         End Function
 
         Public Sub Close()
-            inner.Close()
+            row = rows.Count
         End Sub
 
         Public ReadOnly Property FieldCount As Integer
             Get
-                Return inner.FieldCount
+                Return names.Count
             End Get
         End Property
 
         Public ReadOnly Property HasRows As Boolean
             Get
-                Return inner.HasRows
+                Return rows.Count > 0
             End Get
         End Property
 
         Public Function GetName(i As Integer) As String
-            Return inner.GetName(i)
+            Return names(i)
         End Function
 
         ''' <summary>A column's value as Jet gives it: BOOLEAN columns as Boolean, whole numbers as Integer where they fit.</summary>
         Public Function GetValue(i As Integer) As Object
-            Dim v As Object = inner.GetValue(i)
+            Dim v As Object = rows(row)(i)
             If Convert.IsDBNull(v) Then Return v
-            If inner.GetDataTypeName(i).ToUpperInvariant() = "BOOLEAN" Then Return Convert.ToInt64(v) <> 0
+            If isBoolean(i) Then Return Convert.ToInt64(v) <> 0
             If TypeOf v Is Long AndAlso CLng(v) >= Integer.MinValue AndAlso CLng(v) <= Integer.MaxValue Then Return CInt(v)
             Return v
         End Function
@@ -164,7 +182,7 @@ Namespace Global.System.Data.OleDb
         End Function
 
         Public Function IsDBNull(i As Integer) As Boolean
-            Return inner.IsDBNull(i)
+            Return Convert.IsDBNull(rows(row)(i))
         End Function
 
         Default Public ReadOnly Property Item(i As Integer) As Object
@@ -175,7 +193,7 @@ Namespace Global.System.Data.OleDb
 
         Default Public ReadOnly Property Item(name As String) As Object
             Get
-                Return GetValue(inner.GetOrdinal(name))
+                Return GetValue(names.FindIndex(Function(n) String.Equals(n, name, StringComparison.OrdinalIgnoreCase)))
             End Get
         End Property
 

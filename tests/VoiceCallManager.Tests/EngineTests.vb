@@ -71,12 +71,27 @@ Public Class EngineTests
         Assert.True(asked.AsyncWaitHandle.WaitOne(20000))
         Assert.Equal("/r?id=7&s=Success&d=", listener.EndGetContext(asked).Request.RawUrl)
         listener.Close()
+        Assert.Equal("Thank you", SmsSent())
+        [Stop]()
+    End Sub
+
+    ''' <summary>The text of the first SMS the modem was given.</summary>
+    Private Function SmsSent() As String
         For i As Integer = 1 To 100
             If File.Exists(Path.Combine(dir, "modem.log")) Then Exit For
             Thread.Sleep(200)
         Next
-        Dim pdu As String = File.ReadAllLines(Path.Combine(dir, "modem.log"))(0).Substring(4)
-        Assert.Equal("Thank you", PDUDecoder.Decode(pdu).Text)
+        Return PDUDecoder.Decode(File.ReadAllLines(Path.Combine(dir, "modem.log"))(0).Substring(4)).Text
+    End Function
+
+    <Fact>
+    Public Sub AChannelWithItsOwnSmsTextLogsItsCallAfterAnotherConnectionHasWritten()
+        ' The channel keeps a reader of its own smssettings row open; the main connection writes meanwhile.
+        StartChannel("BSNL 3G", "9000000001", setup:=Sub(play) Exec("insert into smssettings values('Channel1','Own text')"))
+        Exec("insert into groupmaster values('H',0)")
+        Assert.Equal({"9000000001"}, WaitFor("select mobileno from success"))
+        Assert.Empty(Rows("select * from outbox"))
+        Assert.Equal("Own text", SmsSent())
         [Stop]()
     End Sub
 
@@ -108,9 +123,13 @@ Public Class EngineTests
     End Sub
 
     <Fact>
-    Public Sub AnIncomingCallFromAGroupWithAutoReplyAudioIsAnsweredAndLogged()
+    Public Sub IncomingCallsFromAGroupWithAutoReplyAudioAreAnsweredRecordedAndLoggedOneAfterAnother()
         StartChannel("BSNL 3G", "", caller:="+919000000001", setup:=Sub(play) Exec("insert into groupaudiofile values('G',0,?)", play))
-        Assert.Equal({"9000000001|Channel1|AutoReply"}, WaitFor("select mobileno,channel,type from inbox"))
+        Assert.Equal({"9000000001|Channel1|AutoReply", "9000000001|Channel1|AutoReply"}, WaitFor("select mobileno,channel,type from inbox", 2))
+        ' Each recording's header holds its length.
+        For Each wav As String In Directory.GetFiles(Path.Combine(dir, "DTMFFiles")).OrderBy(Function(f) f).Take(2)
+            Assert.Equal(New FileInfo(wav).Length - 8, BitConverter.ToInt32(File.ReadAllBytes(wav), 4))
+        Next
         [Stop]()
     End Sub
 
