@@ -19,7 +19,7 @@ Public Class frmOutbox
     Dim totrow, pgnum, totpg As Integer
 
     Private Sub frmOutbox_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Mono raises Activated before Load for a new MDI child; the list is first read in Load.
+        ' Mono raises Activated before Load for a new MDI child; Load then runs it once the query is set.
         If query Is Nothing Then Exit Sub
         Me.WindowState = FormWindowState.Maximized
         Me.Width = ScreenW
@@ -74,6 +74,7 @@ Public Class frmOutbox
         FillChannel()
         FillAudioPath()
         ReadFolder()
+        frmOutbox_Activated(sender, e)
     End Sub
     Private Sub CreateColumn(ByVal s As String, ByVal w As Integer)
         'create the column header by using ColumnHeader Class
@@ -318,8 +319,8 @@ Public Class frmOutbox
     Private Sub WriteText()
         Dim SW As New IO.StreamWriter(filename)
         SW.WriteLine("Mobile No,Person Name,Audio Path,Channel,Create Date Time,Priority,MessageID")
-        ' Exports every Outbox row in AutoNo order, whatever page or search is shown.
-        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,CreateddtTm,Priority,MessageID from Outbox order by AutoNo", con)
+        ' Exports the rows of the last search (every Outbox row when there is none), in AutoNo order.
+        com = New OleDb.OleDbCommand(expquery, con)
         dr = com.ExecuteReader
         While dr.Read
             For i = 0 To dr.FieldCount - 1
@@ -364,7 +365,7 @@ Public Class frmOutbox
         oBook = oExcel.Workbooks.Open(filename)
         oSheet = oBook.ActiveSheet
 
-        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,CreateddtTm,Priority,MessageID from Outbox order by AutoNo", con)
+        com = New OleDb.OleDbCommand(expquery, con)
         dr = com.ExecuteReader
         ' Data starts at row 2, leaving row 1 of the template untouched. Columns A to G come from
         ' character codes 65 to 71, one for each of the 7 selected fields.

@@ -263,7 +263,7 @@ Public Class frmSchedule
     Private Sub WriteText()
         Dim objWriter As New System.IO.StreamWriter(filename)
         objWriter.WriteLine("Mobile No,Person Name,AudioPath,Channel,Priority,Schedule Date,Schedule Time,Status")
-        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,Priority,ScheduleDate,ScheduleTime,Status from Schedulesms order by autono", con)
+        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,Priority,ScheduleDate,ScheduleTime,Status from schedule order by autono", con)
         dr = com.ExecuteReader
         While dr.Read()
             For i = 0 To dr.FieldCount - 1
@@ -305,7 +305,7 @@ Public Class frmSchedule
         fi.CopyTo(filename, True)
         objbook = MyExcel.Workbooks.Open(filename)
         objsheet = objbook.ActiveSheet()
-        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,Priority,ScheduleDate,ScheduleTime,Status from Schedulesms order by autono", con)
+        com = New OleDb.OleDbCommand("select MobileNo,PersonName,AudioPath,Channel,Priority,ScheduleDate,ScheduleTime,Status from schedule order by autono", con)
         dr = com.ExecuteReader
         ' Data starts on row 2, and row 1 keeps whatever the template holds. Chr(65) is "A", so
         ' fields 0 to 7 fill columns A to H.

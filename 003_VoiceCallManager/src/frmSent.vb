@@ -52,7 +52,7 @@ Public Class frmSent
     ''' the current query and paging restarts at page 1 whenever the form regains focus.
     ''' </summary>
     Private Sub frmSent_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
-        ' Mono raises Activated before Load for a new MDI child; the list is first read in Load.
+        ' Mono raises Activated before Load for a new MDI child; Load then runs it once the query is set.
         If query Is Nothing Then Exit Sub
         Me.WindowState = FormWindowState.Maximized
         Me.Width = ScreenW
@@ -90,6 +90,7 @@ Public Class frmSent
         FillAudioPath()
         FillReason()
         no = -1
+        frmSent_Activated(sender, e)
     End Sub
 
     Private Sub FillChannel()

@@ -10,8 +10,25 @@ Public Class FolderTests
     End Sub
 
     <Fact>
-    Public Sub OutboxSearchNarrowsTheListAndDeleteRemovesTheCheckedRow()
+    Public Sub OutboxOpensOnItsFirstPageAndNextShowsTheSecond()
         OpenMain()
+        Exec("insert into outbox values(1,'9000000001','Ann','a.wav','Channel1',?,1,0)", CStr(Now))
+        For i As Integer = 0 To 9
+            Exec("insert into outbox select autono+?,mobileno,personname,audiopath,channel,createddttm,priority,messageid from outbox", 1 << i)
+        Next
+        Dim f As New frmOutbox With {.MdiParent = ObjMDI}
+        f.Show()
+        Assert.Equal("1 To & 1000", f.lblrec.Text)
+        f.cmdnext.PerformClick()
+        Assert.Equal("1001 To & 1024", f.lblrec.Text)
+        Assert.Equal(24, f.lsvoutbox.Items.Count)
+        f.Close()
+        ObjMDI.Hide()
+    End Sub
+
+    <Fact>
+    Public Sub OutboxSearchNarrowsTheListExportAndDelete()
+        Dim dir As String = OpenMain()
         Exec("insert into outbox values(1,'9000000001','Ann','a.wav','Channel1',?,1,0)", CStr(Now))
         Exec("insert into outbox values(2,'9111111111','Bob','b.wav','Channel2',?,2,0)", CStr(Now))
         Dim f As New frmOutbox With {.MdiParent = ObjMDI}
@@ -21,6 +38,11 @@ Public Class FolderTests
         f.txtmobile.Text = "9111"
         f.cmdsearch.PerformClick()
         Assert.Equal(1, f.lsvoutbox.Items.Count)
+        Dim csv As String = Path.Combine(dir, "outbox.csv")
+        Answering(Sub() f.exporttool.PerformClick(), csv)
+        Dim lines() As String = File.ReadAllLines(csv)
+        Assert.Equal(2, lines.Length)
+        Assert.StartsWith("9111111111,Bob,", lines(1))
         Check(f.lsvoutbox, 0)
         Assert.Equal({"Delete"}, Answering(Sub() f.deletetool.PerformClick()))
         Assert.Equal({"1"}, Rows("select autono from outbox"))
@@ -56,8 +78,8 @@ Public Class FolderTests
     End Sub
 
     <Fact>
-    Public Sub ScheduleRowsArePausedAndResumedAndOnlyDueUnpausedOnesMoveToOutbox()
-        OpenMain()
+    Public Sub ScheduleRowsArePausedResumedAndExportedAndOnlyDueUnpausedOnesMoveToOutbox()
+        Dim dir As String = OpenMain()
         Dim past As Date = Now.AddMinutes(-1), later As Date = Now.AddHours(1)
         For Each r As Object() In {New Object() {1, "9000000001", past}, New Object() {2, "9000000002", later}, New Object() {3, "9000000003", past}}
             Exec("insert into schedule values(?,?,'P','a.wav','Any',2,?,?,'UnProcessed')", r(0), r(1), CDate(r(2)).ToString("MM/dd/yyyy"), CDate(r(2)).ToString("HH:mm:ss"))
@@ -71,6 +93,9 @@ Public Class FolderTests
         Check(f.lsvschedule, 0)
         f.resumetool.PerformClick()
         Assert.Equal({"UnProcessed", "UnProcessed", "Pause"}, Rows("select status from schedule order by autono"))
+        Dim csv As String = Path.Combine(dir, "schedule.csv")
+        Answering(Sub() f.exporttool.PerformClick(), csv)
+        Assert.Equal(Rows("select mobileno,personname,audiopath,channel,priority,scheduledate,scheduletime,status from schedule order by autono").Select(Function(r) r.Replace("|", ",")), File.ReadAllLines(csv).Skip(1))
         ObjMDI.StartSchedule()
         For i As Integer = 1 To 50
             If Rows("select status from schedule where autono=1")(0) = "Processed" Then Exit For
