@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.Threading
-
 ''' <summary>
 ''' The schedule worker that MDIParent.StartSchedule runs on its own thread: until scheduleflag is
 ''' set, each UnProcessed schedule row whose date and time have come is put into outbox and marked

@@ -1,6 +1,5 @@
 Imports System.Data.OleDb
 Imports SpeechLib
-Imports System.IO
 
 Partial Public Class frmCompose
     Inherits System.Windows.Forms.Form
@@ -590,9 +589,8 @@ Partial Public Class frmCompose
     End Sub
 
     ''' <summary>Queues the calls of the checked call type, into outbox or, with Schedule Voice Call, into schedule.</summary>
-    Public Sub sendtool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sendtool.Click, cmdsend.Click
+    Private Sub sendtool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles sendtool.Click, cmdsend.Click
         Try
-            Directory.CreateDirectory(AppPath & "\SpeechToWav")
             If rbsingle.Checked Then
                 If txtmobileno.Text = "" Then
                     MsgBox("Please Enter Mobile No.", , "Mobile No")

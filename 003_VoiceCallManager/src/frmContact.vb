@@ -109,7 +109,7 @@ Public Class frmContact
         sender.Text = StrConv(sender.Text, VbStrConv.ProperCase)
     End Sub
 
-    Public Sub savetool1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savetool1.Click
+    Private Sub savetool1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles savetool1.Click
         Try
             If txtfname.Text = "" Or txtmobile.Text = "" Then
                 MsgBox("Please Enter First Name and Mobile No.", MsgBoxStyle.Information, "Cann't Empty")
@@ -139,7 +139,7 @@ Public Class frmContact
         End Try
     End Sub
 
-    Public Sub deletetool1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deletetool1.Click
+    Private Sub deletetool1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles deletetool1.Click
         If lsvcontact.SelectedItems.Count <> 1 Then Exit Sub
         If MessageBox.Show("Really  want to Delete This Record?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
             com = New OleDb.OleDbCommand("delete from contactmaster where firstname=? and lastname=? and mobileno=?", con)

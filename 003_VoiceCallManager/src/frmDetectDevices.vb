@@ -1,6 +1,3 @@
-Imports System.Data.OleDb
-Imports System.IO.Ports
-
 Public Class frmDetectDevices
 
     Private Sub frmDetectDevices_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
@@ -52,7 +49,7 @@ Public Class frmDetectDevices
     End Function
 
     ''' <summary>One portsetting row per port given a channel; ChannelStr follows.</summary>
-    Public Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click, cmdnext.Click
+    Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click, cmdnext.Click
         Dim channels As New List(Of String)
         For Each row As DataGridViewRow In dgvports.Rows
             If row.Cells(1).Value <> "" Then

@@ -98,6 +98,7 @@ Partial Public Class frmOutboxWeb
     ''' Same rule applies here: f has 51 elements, indices 0 through 50.
     ''' </summary>
     Dim f(50) As String
+    Dim strvalues() As String
 
 
     Private Sub cmdclose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdclose.Click
@@ -353,18 +354,18 @@ Partial Public Class frmOutboxWeb
         cmbchannel8.Items.Add("Any")
         cmbchannel9.Items.Add("Any")
         cmbchannel10.Items.Add("Any")
-        f = ChannelStr.Split(",")
-        For i = 0 To UBound(f)
-            cmbchannel1.Items.Add(f(i))
-            cmbchannel2.Items.Add(f(i))
-            cmbchannel3.Items.Add(f(i))
-            cmbchannel4.Items.Add(f(i))
-            cmbchannel5.Items.Add(f(i))
-            cmbchannel6.Items.Add(f(i))
-            cmbchannel7.Items.Add(f(i))
-            cmbchannel8.Items.Add(f(i))
-            cmbchannel9.Items.Add(f(i))
-            cmbchannel10.Items.Add(f(i))
+        strvalues = ChannelStr.Split(",")
+        For i = 0 To UBound(strvalues)
+            cmbchannel1.Items.Add(strvalues(i))
+            cmbchannel2.Items.Add(strvalues(i))
+            cmbchannel3.Items.Add(strvalues(i))
+            cmbchannel4.Items.Add(strvalues(i))
+            cmbchannel5.Items.Add(strvalues(i))
+            cmbchannel6.Items.Add(strvalues(i))
+            cmbchannel7.Items.Add(strvalues(i))
+            cmbchannel8.Items.Add(strvalues(i))
+            cmbchannel9.Items.Add(strvalues(i))
+            cmbchannel10.Items.Add(strvalues(i))
         Next
     End Sub
     Private Sub cmdselect_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdselect.Click
@@ -769,7 +770,7 @@ Partial Public Class frmOutboxWeb
     End Sub
 
     ''' <summary>Starts a reader for each checked slot over its saved settings: the mirror of cmdstopread_Click.</summary>
-    Public Sub cmdstartread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartread.Click
+    Private Sub cmdstartread_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdstartread.Click
         WebReadFlag = False
         For n As Integer = 1 To 10
             If CType(Controls.Find("chk" & n, True)(0), CheckBox).Checked Then

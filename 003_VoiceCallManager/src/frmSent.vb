@@ -79,10 +79,10 @@ Public Class frmSent
         Me.Width = ScreenW
         Me.Height = ScreenH
         all = False
-        ' The default view shows today's calls by CallDttm, at most SentCount rows.
+        ' The default view shows today's rows by the table's date column (datecol), at most SentCount rows.
         query = "select top " & SentCount & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by AutoNo"
         ' The export query has no date condition, so exporting from the default view writes every
-        ' Success row, not only today's.
+        ' row of the table, not only today's.
         expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
         cntquery = "select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' "
         ReadFolder()
@@ -172,8 +172,8 @@ Public Class frmSent
                 li = New ListViewItem
                 li.Checked = False
                 ' Field i lands in subitem i+1, because subitem 0 is the item's own empty text
-                ' under the checkbox column. The headers above must follow the Success field
-                ' order.
+                ' under the checkbox column. The headers that CreateColumns makes must follow the
+                ' listed table's field order.
                 For i = 0 To dr.FieldCount - 1
                     ' Null or empty fields become a space, so every row keeps one subitem per
                     ' field.
@@ -274,7 +274,7 @@ Public Class frmSent
                 For Each li In checkedItems
                     ' SubItems(1) is the hidden Auto No column and SubItems(2) is Mobile No. This
                     ' holds only while select * returns AutoNo and MobileNo as the first two
-                    ' Success fields.
+                    ' fields of the listed table.
                     no = CInt(li.SubItems(1).Text)
                     mobile = li.SubItems(2).Text
                     ' OLE DB parameters bind by position, not by name, so the AddWithValue calls
@@ -285,7 +285,6 @@ Public Class frmSent
                     com.ExecuteNonQuery()
                 Next
                 ObjMDI.StatusStrip.Items(0).Text = "Checked Records Deleted Successfully."
-                RefreshCaption()
                 ReadFolder()
                 ' Clearing chkall fires CheckedChanged, which unchecks every row of the reloaded
                 ' list.
@@ -357,7 +356,7 @@ Public Class frmSent
                 com = New OleDbCommand("select * from " & tbl & " where autono=" & no, con)
                 dr = com.ExecuteReader()
                 If dr.Read Then
-                    ' The copy gets a fresh outbox number and the current time. The Success row
+                    ' The copy gets a fresh outbox number and the current time. The listed row
                     ' stays in place.
                     no = FindNextNo("outbox")
                     ' The values are positional, so they must follow the outbox column order.
@@ -588,7 +587,7 @@ Public Class frmSent
             ' One day is added to the To date because the bound is a midnight value. A To date of
             ' day D becomes midnight of D+1, so calls made later on day D are still kept. M/d/yyyy
             ' is used because Access reads # date literals month-first. This filter is on
-            ' CreateddtTm, while the default view filters on CallDttm.
+            ' CreateddtTm, while the default view filters on the table's date column (datecol).
             expquery = expquery & " CreateddtTm between #" & Format(CDate(txtdtfrom.Text), "M/d/yyyy") & "# and  #" & Format(DateAdd(DateInterval.Day, 1, CDate(txtdtto.Text)), "M/d/yyyy") & "# "
             query = query & " CreateddtTm between #" & Format(CDate(txtdtfrom.Text), "M/d/yyyy") & "# and  #" & Format(DateAdd(DateInterval.Day, 1, CDate(txtdtto.Text)), "M/d/yyyy") & "# "
             cntquery = cntquery & " CreateddtTm between #" & Format(CDate(txtdtfrom.Text), "M/d/yyyy") & "# and  #" & Format(DateAdd(DateInterval.Day, 1, CDate(txtdtto.Text)), "M/d/yyyy") & "# "

@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>MapSimNo: the SIM's AT+CIMI reply and its mobile number, which the call window shows.</summary>
 Public Class frmSimCardMap
 
@@ -16,7 +14,7 @@ Public Class frmSimCardMap
         WindowState = FormWindowState.Maximized
     End Sub
 
-    Public Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+    Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
         com = New OleDbCommand("delete from MapSimNo", con)
         com.ExecuteNonQuery()
         For Each row As DataGridViewRow In dgvmap.Rows

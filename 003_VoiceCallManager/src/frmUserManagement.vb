@@ -1,5 +1,3 @@
-Imports System.Data.OleDb
-
 ''' <summary>
 ''' The HTTP API's users (UserManagement), which MyHandler checks: name, password, validity date, credit, active,
 ''' default priority and default voice profile. Rows are added, edited and deleted in the grid; Save stores them.
@@ -19,7 +17,7 @@ Public Class frmUserManagement
         WindowState = FormWindowState.Maximized
     End Sub
 
-    Public Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
+    Private Sub cmdsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsave.Click
         For Each row As DataGridViewRow In dgvusers.Rows
             If Not row.IsNewRow AndAlso (row.Cells(0).Value = "" Or row.Cells(1).Value = "" Or Not IsDate(row.Cells(2).Value) Or Not IsNumeric(row.Cells(3).Value)) Then
                 MsgBox("Each user needs a name, a password, a validity date and a credit.", , "User")

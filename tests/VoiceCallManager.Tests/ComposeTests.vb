@@ -10,6 +10,7 @@ Public Class ComposeTests
     ''' <summary>A database with a 16 kHz 16-bit mono profile "P", group Sales of Ann and Bob, and Compose open.</summary>
     Private Function Compose() As frmCompose
         dir = OpenMain()
+        Directory.CreateDirectory(Path.Combine(dir, "SpeechToWav"))
         ChannelStr = "Channel1"
         Exec("insert into voiceprofile values('P','English_(Great_Britain)',0,100,'16kHz 16 Bit Mono',18)")
         Exec("insert into groupmaster values('Sales',2)")
