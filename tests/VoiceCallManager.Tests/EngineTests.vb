@@ -15,13 +15,8 @@ Public Class EngineTests
     ''' <summary>A database with Channel1 on a fresh modem of the given type, 3 s dial delay, and one queued call.</summary>
     Private Function StartChannel(ByVal type As String, ByVal number As String, Optional ByVal msgid As Integer = 0, Optional ByVal reply As String = "", Optional ByVal caller As String = "", Optional ByVal setup As Action(Of String) = Nothing, Optional ByVal keys As String = Nothing) As VoiceCallClass
         dir = TestDb.Open()
-        Dim root As String = TestDb.Root()
         Dim link As String = Path.Combine(dir, "tty")
-        modem = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & root & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log " & caller & " 3""")
-        For i As Integer = 1 To 50
-            If File.Exists(link) Then Exit For
-            Thread.Sleep(100)
-        Next
+        modem = StartModem(link, dir, caller & " 3")
         Exec("insert into portsetting values('Channel1',?,'',?,?)", link, type, If(caller = "", "OutGoing", "InComing"))
         Exec("insert into settings values(3,'','',30,1,?,60,2000)", keys IsNot Nothing)
         Environment.SetEnvironmentVariable("VCM_CAPTURE_WAV", keys)

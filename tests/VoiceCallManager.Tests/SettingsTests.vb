@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Windows.Forms
 Imports VoiceCallManager
 Imports Xunit
@@ -10,11 +9,7 @@ Public Class SettingsTests
     Public Sub ADetectedModemIsSavedAsAChannelThatTheCallWindowShows()
         Dim dir As String = OpenMain()
         Const port As String = "/dev/ttyUSB9"
-        Dim modem As Process = Process.Start("socat", "PTY,link=" & port & ",raw,echo=0 ""EXEC:mono " & Root() & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log""")
-        For i As Integer = 1 To 50
-            If File.Exists(port) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        Dim modem As Process = StartModem(port, dir)
         Try
             ObjMDI.mnudetect.PerformClick()
             Dim row As DataGridViewRow = ObjDetectDevice.dgvports.Rows.Cast(Of DataGridViewRow).Single(Function(r) r.Cells(0).Value = port)

@@ -56,6 +56,19 @@ Module TestDb
         Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
     End Function
 
+    ''' <summary>
+    ''' The modem stand-in (BSNL 3G, its log in dir) on a pseudo-terminal linked at link, once the link is there; args
+    ''' (caller and call seconds) follow the log file.
+    ''' </summary>
+    Function StartModem(ByVal link As String, ByVal dir As String, Optional ByVal args As String = "") As Process
+        Dim modem As Process = Process.Start("socat", "PTY,link=" & link & ",raw,echo=0 ""EXEC:mono " & Root() & "/stubs/Modem/bin/Debug/net48/Modem.exe BSNL_3G 404450000000001 " & dir & "/modem.log " & args & """")
+        For i As Integer = 1 To 50
+            If File.Exists(link) Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Return modem
+    End Function
+
     ' The program's own OleDbCommand (the database stand-in compiled into it).
     Private Function Command(ByVal sql As String, ByVal values() As Object) As Object
         Dim c As Object = Activator.CreateInstance(GetType(MDIParent).Assembly.GetType("System.Data.OleDb.OleDbCommand"), sql, con)
