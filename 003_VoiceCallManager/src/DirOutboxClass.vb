@@ -82,7 +82,7 @@ Public Class DirOutboxClass
         End If
         tdr1.Close()
         For i = 0 To voiceperson.GetUpperBound(0)
-            If person = voiceperson(i) Then
+            If voiceperson(i) <> "" AndAlso person = voiceperson(i) Then
                 perindex = i
                 ' Leaving here keeps the first matching voice.
                 Exit Sub
@@ -140,8 +140,9 @@ Public Class DirOutboxClass
                                     sw.Close()
                                     ' The WAV is written beside the script as mobile_time.wav.
                                     ' Slashes, colons and spaces in the time are replaced with "_"
-                                    ' so the name is a valid file name.
-                                    dummy = afile.Substring(0, afile.LastIndexOf("\")) & "\" & mobile & "_" & VB.Replace(VB.Replace(VB.Replace(VB.Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                    ' so the name is a valid file name; a name taken in the same
+                                    ' second gets _1, _2 and so on.
+                                    dummy = FreeFileName(afile.Substring(0, afile.LastIndexOf("\")) & "\" & mobile & "_" & VB.Replace(VB.Replace(VB.Replace(VB.Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                     afile = dummy & ""
                                     Svoice = New SpeechLib.SpVoiceClass
                                     spfstream = New SpeechLib.SpFileStreamClass
@@ -171,7 +172,7 @@ Public Class DirOutboxClass
                                 End If
                             ElseIf (Not LCase(afile).Contains(".txt") And Not LCase(afile).Contains(".mp3") And Not LCase(afile).Contains(".wav")) Then
                                 speechtext = afile
-                                dummy = AppPath & "/RecordedFiles/" & mobile & "_" & VB.Replace(VB.Replace(VB.Replace(VB.Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                dummy = FreeFileName(AppPath & "/RecordedFiles/" & mobile & "_" & VB.Replace(VB.Replace(VB.Replace(VB.Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 afile = dummy & ""
                                 Svoice = New SpeechLib.SpVoiceClass
                                 spfstream = New SpeechLib.SpFileStreamClass
@@ -209,6 +210,7 @@ x:
                 Thread.Sleep(1000)
             Catch ex As Exception
                 If dOutFlag Then Exit Sub
+                Thread.Sleep(1000)
             End Try
         End While
     End Sub

@@ -389,9 +389,9 @@ Public Class ForwardGroup
                 Svoice.Rate = pitch
                 Svoice.Volume = speech_volume
                 ' ListBox1 holds the voice descriptions in GetVoices order (see FillVoiceList), so
-                ' the position of the profile's VPersonName there picks the same voice here. The
-                ' profile's voice name must match one of those descriptions.
-                Svoice.Voice = Svoice.GetVoices("", "").Item(Me.ListBox1.Items.IndexOf(voice))
+                ' the position of the profile's VPersonName there picks the same voice here. A
+                ' name that matches none of those descriptions picks the first voice.
+                Svoice.Voice = Svoice.GetVoices("", "").Item(Math.Max(0, Me.ListBox1.Items.IndexOf(voice)))
                 ' svsf is never set, so it is 0, the default synchronous flag. Speak returns only
                 ' after the whole text is written, before the stream is closed below.
                 Svoice.Speak(text, svsf)
@@ -423,7 +423,7 @@ Public Class ForwardGroup
                 Svoice.AudioOutputStream = sp
                 Svoice.Rate = pitch
                 Svoice.Volume = speech_volume
-                Svoice.Voice = Svoice.GetVoices("", "").Item(Me.ListBox1.Items.IndexOf(voice))
+                Svoice.Voice = Svoice.GetVoices("", "").Item(Math.Max(0, Me.ListBox1.Items.IndexOf(voice)))
                 Svoice.Speak(text, svsf)
                 sp.Close()
             End If
@@ -591,30 +591,34 @@ Public Class ForwardGroup
         ' The template is copied over the chosen file, replacing any file already there, and the
         ' data is written into the copy.
         f.CopyTo(filename, True)
-        xlw = xlapp.Workbooks.Open(filename)
-        xls = xlw.ActiveSheet
-        com = New OleDbCommand("select *  from forwardgroup order by groupname", con)
-        dr = com.ExecuteReader
-        ' Data starts on row 2, so row 1 stays as copied from the template. Reading stops at the
-        ' first failed Read, so an empty table leaves only the template.
-        For k = 2 To 1000000
-            If dr.Read = False Then
-                Exit For
-            End If
-            ' The outer loop body runs only once. The inner loop moves j from 65 to 69, so Next j
-            ' takes it to 70 and the loop stops. Fields 0 to 3 land in columns A to D; for
-            ' example, row 2 gets A2, B2, C2 and D2.
-            For j = 65 To 68
-                For i = 0 To 3
-                    xls.Range(Chr(j) & k).Value = dr(i)
-                    j = j + 1
+        Try
+            xlw = xlapp.Workbooks.Open(filename)
+            xls = xlw.ActiveSheet
+            com = New OleDbCommand("select *  from forwardgroup order by groupname", con)
+            dr = com.ExecuteReader
+            ' Data starts on row 2, so row 1 stays as copied from the template. Reading stops at the
+            ' first failed Read, so an empty table leaves only the template.
+            For k = 2 To 1000000
+                If dr.Read = False Then
+                    Exit For
+                End If
+                ' The outer loop body runs only once. The inner loop moves j from 65 to 69, so Next j
+                ' takes it to 70 and the loop stops. Fields 0 to 3 land in columns A to D; for
+                ' example, row 2 gets A2, B2, C2 and D2.
+                For j = 65 To 68
+                    For i = 0 To 3
+                        xls.Range(Chr(j) & k).Value = dr(i)
+                        j = j + 1
+                    Next
                 Next
             Next
-        Next
-        dr.Close()
-        xlw.Save()
-        xlw.Close()
-        xlapp.Quit()
+            xlw.Save()
+        Finally
+            ' Runs on an error too, so no reader stays open and no Excel is left running.
+            If dr IsNot Nothing Then dr.Close()
+            If xlw IsNot Nothing Then xlw.Close()
+            xlapp.Quit()
+        End Try
 
         xls = Nothing
         xlw = Nothing

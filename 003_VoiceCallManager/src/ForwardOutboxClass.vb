@@ -57,7 +57,7 @@ Public Class ForwardOutboxClass
         tdr1.Close()
 
         For i = 0 To voiceperson.GetUpperBound(0)
-            If person = voiceperson(i) Then
+            If voiceperson(i) <> "" AndAlso person = voiceperson(i) Then
                 perindex = i
                 Exit For
             End If
@@ -131,7 +131,7 @@ Public Class ForwardOutboxClass
                                 sw = New StreamReader(message)
                                 speechtext = sw.ReadToEnd
                                 sw.Close()
-                                dummy = message.Substring(0, message.LastIndexOf("\")) & "\" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                dummy = FreeFileName(message.Substring(0, message.LastIndexOfAny(New Char() {"\"c, "/"c})) & "\" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 message = dummy
                                 Svoice = New SpVoice
                                 spfstream = New SpFileStream
@@ -155,7 +155,7 @@ Public Class ForwardOutboxClass
                             End If
                         ElseIf LCase(message).Contains(".txt") = False And LCase(message).Contains(".wav") = False Then
                             speechtext = message
-                            dummy = AppPath & "/RecordedFiles/" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                            dummy = FreeFileName(AppPath & "/RecordedFiles/" & mobile & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                             message = dummy
                             Svoice = New SpVoice
                             spfstream = New SpFileStream
@@ -216,6 +216,7 @@ A:                  Next
                 Threading.Thread.Sleep(1000)
             Catch ex As Exception
                 If fOutFlag = True Then Exit Sub
+                Threading.Thread.Sleep(1000)
             End Try
         Loop Until fOutFlag
 

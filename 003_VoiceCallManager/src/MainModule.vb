@@ -272,9 +272,11 @@ Module MainModule
                         ' The first 159 characters are scanned for the last space, so each piece
                         ' is at most 158 characters. The remainder keeps that space at its start.
                         ' For example, 300 characters with a space at index 150 give a
-                        ' 150-character piece and a 150-character remainder.
+                        ' 150-character piece and a 150-character remainder. With no space after
+                        ' the first character, the piece is the first 159 characters.
                         t = temp.Substring(0, 159)
                         i = t.LastIndexOf(" ")
+                        If i <= 0 Then i = 159
                         t = temp.Substring(0, i)
                         temp = temp.Substring(i)
                     Else
@@ -319,6 +321,22 @@ Module MainModule
             s.Close()
         End If
     End Sub
+
+    ''' <summary>A field of a comma-separated line: in quotes, its own quotes doubled, when it holds a comma or a quote.</summary>
+    Public Function CsvField(ByVal s As String) As String
+        If s.Contains(",") Or s.Contains("""") Then Return """" & s.Replace("""", """""") & """"
+        Return s
+    End Function
+
+    ''' <summary>The path itself when no file has it, else the first free name_1, name_2 ... before its extension.</summary>
+    Public Function FreeFileName(ByVal fname As String) As String
+        Dim i As Integer
+        FreeFileName = fname
+        While File.Exists(FreeFileName)
+            i = i + 1
+            FreeFileName = fname.Insert(fname.LastIndexOf("."), "_" & i)
+        End While
+    End Function
 
     Public Function fileexist(ByVal f As String) As Boolean
         Dim fi As System.IO.FileInfo

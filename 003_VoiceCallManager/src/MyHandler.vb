@@ -55,7 +55,7 @@ Public Class MyHandler
         FillVoiceList()
 
         For i = 0 To voiceperson.GetUpperBound(0)
-            If person = voiceperson(i) Then
+            If voiceperson(i) <> "" AndAlso person = voiceperson(i) Then
                 perindex = i
                 Exit Sub
             End If
@@ -103,7 +103,7 @@ Public Class MyHandler
 
         Catch ex As Exception
             Console.WriteLine(ex.Message)
-
+            Total = 0
         Finally
             If Not response Is Nothing Then response.Close()
 
@@ -113,6 +113,8 @@ Public Class MyHandler
 
 
         End Try
+        ' A failed or empty download leaves no file behind, so it is fetched again next time.
+        If Total = 0 AndAlso File.Exists(localFilename) Then File.Delete(localFilename)
         Return Total
     End Function
     Public Overrides Function Process(ByVal server As HttpServer, ByVal request As RedCorona.Net.HttpRequest, ByVal response As RedCorona.Net.HttpResponse) As Boolean
@@ -167,9 +169,10 @@ Public Class MyHandler
                         response.Content = "Incomplete Parameter."
                     Else
 
-                        com = New OleDbCommand("select * from UserManagement where UserName=? and UPassword=? and Validity > #" & Now & "# and Credit > 0", con)
+                        com = New OleDbCommand("select * from UserManagement where UserName=? and UPassword=? and Validity > ? and Credit > 0", con)
                         com.Parameters.AddWithValue("@UserName", UserName)
                         com.Parameters.AddWithValue("@UPassword", Password)
+                        com.Parameters.AddWithValue("@Validity", Now)
                         dr2 = com.ExecuteReader
                         If dr2.Read = True Then
 
@@ -214,13 +217,14 @@ Public Class MyHandler
                                     FindPersonIndex(vprofile)
 
 
-                                    downloadedFileName = vfilename.Substring(vfilename.LastIndexOf("/") + 1)
+                                    downloadedFileName = vfilename.Substring(vfilename.LastIndexOfAny(New Char() {"/"c, "\"c}) + 1)
                                     downloadedFileName = downloadedFileName.Insert(0, sendtextfilename)
                                     vnumber = vfilename & " " & downloadedFileName
                                     result = DownloadFile(vfilename, downloadedFileName)
                                     If result > 0 Then
                                         vfilename = downloadedFileName
                                     Else
+                                        dr2.Close()
                                         response.Content = "Invalid File."
                                         Return True
                                     End If
@@ -229,7 +233,7 @@ Public Class MyHandler
                                     sr.Close()
 
 
-                                    vfilename = sendtextfilename & strmobile.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                    vfilename = FreeFileName(sendtextfilename & Left(strmobile, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
 
                                     Svoice = New SpeechLib.SpVoice
                                     spfstream = New SpeechLib.SpFileStream
@@ -244,7 +248,7 @@ Public Class MyHandler
 
                                     spfstream.Close()
                                 Else
-                                    downloadedFileName = vfilename.Substring(vfilename.LastIndexOf("/") + 1)
+                                    downloadedFileName = vfilename.Substring(vfilename.LastIndexOfAny(New Char() {"/"c, "\"c}) + 1)
                                     downloadedFileName = downloadedFileName.Insert(0, sendtextfilename)
                                     If Not File.Exists(downloadedFileName) Then
 
@@ -253,6 +257,7 @@ Public Class MyHandler
                                         If result > 0 Then
                                             vfilename = downloadedFileName
                                         Else
+                                            dr2.Close()
                                             response.Content = "Invalid File."
                                             Return True
                                         End If
@@ -371,6 +376,7 @@ Public Class MyHandler
                             Else
                                 response.Content = "InActive User"
                             End If
+                            dr2.Close()
                         Else
 
                             dr2.Close()
@@ -412,7 +418,10 @@ Public Class MyHandler
             End If
 
         Catch ex As Exception
-            MsgBox(ex.Message + ex.StackTrace)
+            ' The server thread shows no dialog; the caller gets the error as the reply.
+            Console.WriteLine(ex.Message + ex.StackTrace)
+            response.Content = ex.Message
+            Return True
         End Try
     End Function
 End Class

@@ -458,9 +458,11 @@ Public Class VoiceCallClass
                                             ' Capture is stopped and the last captured bytes are
                                             ' drained into the file before the sizes are patched,
                                             ' or they would be missing from both the data and the
-                                            ' counts. mbCapturing is cleared last, which ends the
-                                            ' WaitThread loop.
+                                            ' counts. The WaitThread loop is ended and waited for
+                                            ' first, so no other thread reads or writes meanwhile.
                                             mappBuffer.Stop()
+                                            mbCapturing = False
+                                            mthrNotifyThread.Join()
                                             RecordCapturedData()
                                             ' Patches the sizes CreateRIFF left as 0. Offset 4 is
                                             ' the RIFF size, which is the data length plus the 36
@@ -487,14 +489,14 @@ Public Class VoiceCallClass
                                         ' the row and sent in the web reply.
                                         detail = ExecuteCommand("AT+CEER")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                        ' -1 means no key has been fetched yet. FindNextNo runs
-                                        ' once per PlayVoiceCall run, and later keys are
-                                        ' incremented in memory without reading the table again.
-                                        ' fauto, iauto and oauto follow the same rule.
+                                        ' -1 means no key has been fetched yet. Later keys are one
+                                        ' past the last, or past the table's highest when another
+                                        ' channel has written since. fauto, iauto and oauto
+                                        ' follow the same rule.
                                         If sauto = -1 Then
                                             sauto = FindNextNo("success")
                                         Else
-                                            sauto = sauto + 1
+                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                         End If
                                         ' The "?" placeholders take, in order: mobileno, cname,
                                         ' cchannel, myChannel, cdate, detail and DTMFlog. The
@@ -529,6 +531,8 @@ Public Class VoiceCallClass
                                         wplayer.controls.stop()
                                         If edtmf Then
                                             mappBuffer.Stop()
+                                            mbCapturing = False
+                                            mthrNotifyThread.Join()
                                             RecordCapturedData()
                                             mbwWriter.Seek(4, SeekOrigin.Begin)
                                             mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -548,7 +552,7 @@ Public Class VoiceCallClass
                                         If sauto = -1 Then
                                             sauto = FindNextNo("success")
                                         Else
-                                            sauto = sauto + 1
+                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                         End If
                                         tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
@@ -610,6 +614,8 @@ Public Class VoiceCallClass
                                             wplayer.controls.stop()
                                             If edtmf Then
                                                 mappBuffer.Stop()
+                                                mbCapturing = False
+                                                mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
                                                 mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -629,7 +635,7 @@ Public Class VoiceCallClass
                                             If sauto = -1 Then
                                                 sauto = FindNextNo("success")
                                             Else
-                                                sauto = sauto + 1
+                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             End If
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
@@ -660,7 +666,7 @@ Public Class VoiceCallClass
                                     If fauto = -1 Then
                                         fauto = FindNextNo("fail")
                                     Else
-                                        fauto = fauto + 1
+                                        fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                     End If
                                     ' Fail rows have no duration or DTMF columns. The web reply
                                     ' sends duration 0 and callcomplete NO.
@@ -694,7 +700,7 @@ Public Class VoiceCallClass
                                         If fauto = -1 Then
                                             fauto = FindNextNo("fail")
                                         Else
-                                            fauto = fauto + 1
+                                            fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                         End If
                                         tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
@@ -767,6 +773,8 @@ Public Class VoiceCallClass
                                             wplayer.controls.stop()
                                             If edtmf Then
                                                 mappBuffer.Stop()
+                                                mbCapturing = False
+                                                mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
                                                 mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -786,7 +794,7 @@ Public Class VoiceCallClass
                                             If sauto = -1 Then
                                                 sauto = FindNextNo("success")
                                             Else
-                                                sauto = sauto + 1
+                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             End If
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
@@ -809,6 +817,8 @@ Public Class VoiceCallClass
                                             wplayer.controls.stop()
                                             If edtmf Then
                                                 mappBuffer.Stop()
+                                                mbCapturing = False
+                                                mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
                                                 mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -828,7 +838,7 @@ Public Class VoiceCallClass
                                             If sauto = -1 Then
                                                 sauto = FindNextNo("success")
                                             Else
-                                                sauto = sauto + 1
+                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             End If
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
@@ -882,6 +892,8 @@ Public Class VoiceCallClass
                                                 wplayer.controls.stop()
                                                 If edtmf Then
                                                     mappBuffer.Stop()
+                                                    mbCapturing = False
+                                                    mthrNotifyThread.Join()
                                                     RecordCapturedData()
                                                     mbwWriter.Seek(4, SeekOrigin.Begin)
                                                     mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -901,7 +913,7 @@ Public Class VoiceCallClass
                                                 If sauto = -1 Then
                                                     sauto = FindNextNo("success")
                                                 Else
-                                                    sauto = sauto + 1
+                                                    sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                                 End If
                                                 tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                                 AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
@@ -933,7 +945,7 @@ jkjkjk:                                 Status(myno) = "Fail"
                                         If fauto = -1 Then
                                             fauto = FindNextNo("fail")
                                         Else
-                                            fauto = fauto + 1
+                                            fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                         End If
                                         tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
@@ -961,7 +973,7 @@ jkjkjk:                                 Status(myno) = "Fail"
                                             If fauto = -1 Then
                                                 fauto = FindNextNo("fail")
                                             Else
-                                                fauto = fauto + 1
+                                                fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                             End If
                                             tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
@@ -1131,6 +1143,8 @@ iiko:
                                 secs = DateDiff(DateInterval.Second, playbegin, endcall)
                                 Durtn(myno) = secs
                                 mappBuffer.Stop()
+                                mbCapturing = False
+                                mthrNotifyThread.Join()
                                 RecordCapturedData()
                                 mbwWriter.Seek(4, SeekOrigin.Begin)
                                 mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -1149,7 +1163,7 @@ iiko:
                                 If iauto = -1 Then
                                     iauto = FindNextNo("inbox")
                                 Else
-                                    iauto = iauto + 1
+                                    iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                 End If
                                 ' Inbox "?" order: mobileno, myChannel, detail, then DTMFlog.
                                 tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'AutoReply',?)", tcon1)
@@ -1167,6 +1181,8 @@ iiko:
                                 Durtn(myno) = secs
 
                                 mappBuffer.Stop()
+                                mbCapturing = False
+                                mthrNotifyThread.Join()
                                 RecordCapturedData()
                                 mbwWriter.Seek(4, SeekOrigin.Begin)
                                 mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -1186,7 +1202,7 @@ iiko:
                                 If iauto = -1 Then
                                     iauto = FindNextNo("inbox")
                                 Else
-                                    iauto = iauto + 1
+                                    iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                 End If
                                 tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'AutoReply',?)", tcon1)
                                 AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
@@ -1256,6 +1272,8 @@ iiko:
                                 If s1.Contains(CondisCommand) Then
                                     
                                     mappBuffer.Stop()
+                                    mbCapturing = False
+                                    mthrNotifyThread.Join()
                                     RecordCapturedData()
                                     mbwWriter.Seek(4, SeekOrigin.Begin)
                                     mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
@@ -1281,7 +1299,7 @@ iiko:
                                     If iauto = -1 Then
                                         iauto = FindNextNo("inbox")
                                     Else
-                                        iauto = iauto + 1
+                                        iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                     End If
                                     tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'Forwarder',?)", tcon1)
                                     AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
@@ -1297,7 +1315,7 @@ iiko:
                                         If oauto = -1 Then
                                             oauto = FindNextNo("outbox")
                                         Else
-                                            oauto = oauto + 1
+                                            oauto = Math.Max(oauto + 1, FindNextNo("outbox"))
                                         End If
                                         cname = tdr1.Item("firstname") & " " & tdr1.Item("lastname")
                                         cname = cname.Trim
@@ -1349,12 +1367,11 @@ iiko:
                         End While
 
                     Else
-                        ' This returns from PlayVoiceCall, so the channel stops polling entirely
-                        ' after rejecting such a call. The same happens when no "*ECAV: 1,6,1"
-                        ' line was found.
+                        ' Such a call is hung up and the channel waits for the next one. The same
+                        ' happens when no "*ECAV: 1,6,1" line was found.
                         s1 = ""
                         s = ExecuteCommand("AT+CHUP")
-                        Exit Sub
+                        Continue Do
                     End If
                 End If
 
@@ -1380,8 +1397,9 @@ iiko:
     ''' </summary>
     Public Function FindAudio(ByVal gr As String) As String
         daudiopath = ""
-        tcom3 = New OleDbCommand("select * from groupselectionfile where groupname=? and dtmfentry=" & DTMFlog & " ", tcon1)
+        tcom3 = New OleDbCommand("select * from groupselectionfile where groupname=? and dtmfentry=? ", tcon1)
         tcom3.Parameters.AddWithValue("@groupname", If(gr, ""))
+        tcom3.Parameters.AddWithValue("@dtmfentry", DTMFlog)
         tdr3 = tcom3.ExecuteReader
         If tdr3.Read Then
             daudiopath = tdr3.Item("audiofile")
@@ -1643,7 +1661,7 @@ iiko:
     End Sub
     ''' <summary>
     ''' Polls RecordCapturedData in a tight loop for as long as mbCapturing is True. The call-ending
-    ''' code also calls RecordCapturedData once directly after stopping the buffer.
+    ''' code clears it, waits for this thread, then calls RecordCapturedData once itself.
     ''' </summary>
     Private Sub WaitThread()
         Try
@@ -1890,9 +1908,11 @@ iiko:
             cosVal = 2 * Math.Cos(2 * Math.PI * frequency / samplerate) * Skn1
             Skn = cosVal - Skn2 + sample(k)
         Next
-        Wdt = Math.Exp(-2 * Math.PI * frequency / samplerate)
-        sinVal = Wdt * Skn1
-        Rst = Skn - sinVal
+        ' The magnitude of Skn - e^(-iW)*Skn1, with W the frequency in radians per sample.
+        Wdt = 2 * Math.PI * frequency / samplerate
+        cosVal = Skn - Math.Cos(Wdt) * Skn1
+        sinVal = Math.Sin(Wdt) * Skn1
+        Rst = Math.Sqrt(cosVal * cosVal + sinVal * sinVal)
         ' A result of exactly 0 gives Log10(0) = negative infinity, which never exceeds delim.
         Return 20 * Math.Log10(Math.Abs(Rst))
     End Function

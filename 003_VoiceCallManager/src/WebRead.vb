@@ -68,7 +68,7 @@ Public Class WebRead
         End If
         tdr1.Close()
         For i = 0 To voiceperson.GetUpperBound(0)
-            If person = voiceperson(i) Then
+            If voiceperson(i) <> "" AndAlso person = voiceperson(i) Then
                 perindex = i
                 Exit Sub
             End If
@@ -125,7 +125,7 @@ Public Class WebRead
                                 If Not IsInAudioFolder(ds) Then GoTo k1
                                 If System.IO.File.Exists(ds) = False Then
                                     p = messtr & " " & ds
-                                    Dim z = DownloadFile(messtr, ds)
+                                    If DownloadFile(messtr, ds) = 0 Then GoTo k1
                                     messtr = ds
                                 Else
                                     messtr = ds
@@ -137,7 +137,7 @@ Public Class WebRead
                                 If Not IsInAudioFolder(ds) Then GoTo k1
                                 If System.IO.File.Exists(ds) = False Then
                                     p = messtr & " " & ds
-                                    Dim z = DownloadFile(messtr, ds)
+                                    If DownloadFile(messtr, ds) = 0 Then GoTo k1
                                     messtr = ds
                                 Else
                                     messtr = ds
@@ -145,7 +145,7 @@ Public Class WebRead
                                 sw = New StreamReader(messtr)
                                 speechtext = sw.ReadToEnd()
                                 sw.Close()
-                                messtr = audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 If Not IsInAudioFolder(messtr) Then GoTo k1
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
@@ -164,7 +164,7 @@ Public Class WebRead
                                 sw = New StreamReader(messtr)
                                 speechtext = sw.ReadToEnd()
                                 sw.Close()
-                                messtr = audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 If Not IsInAudioFolder(messtr) Then GoTo k1
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
@@ -183,7 +183,7 @@ Public Class WebRead
                                 Dim reader As StreamReader = New StreamReader(dataStream)
                                 speechtext = reader.ReadToEnd()
                                 reader.Close()
-                                messtr = audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 If Not IsInAudioFolder(messtr) Then GoTo k1
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
@@ -197,7 +197,7 @@ Public Class WebRead
                                 spfstream.Close()
                             ElseIf Strings.LCase(messtr).Contains(".txt") = False And Strings.LCase(messtr).Contains("http://") = False And Strings.LCase(messtr).Contains(".mp3") = False And Strings.LCase(messtr).Contains(".wav") = False Then
                                 speechtext = messtr
-                                messtr = audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav"
+                                messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
                                 If Not IsInAudioFolder(messtr) Then GoTo k1
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
@@ -287,11 +287,15 @@ k1:
             End If
         Catch ex As System.Exception
             Console.WriteLine(ex.Message)
+            breakDown = 0
         Finally
             If Not response Is Nothing Then response.Close()
             If Not s Is Nothing Then s.Close()
             If Not aStream Is Nothing Then aStream.Close()
         End Try
+        ' A failed or empty download leaves no file behind (its message is skipped), so a later
+        ' message naming the same file fetches it again.
+        If breakDown = 0 AndAlso File.Exists(localFilename) Then File.Delete(localFilename)
         Return breakDown
     End Function
 End Class

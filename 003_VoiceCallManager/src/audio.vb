@@ -48,10 +48,10 @@ Public Class audio
 
                 dsCaptureBuffer.GetCurrentPosition(nCurrentReadPosition, nCurrentWritePosition)
 
-                ' The half boundary is BufferBytes/2 - 1, so with 8000 bytes it is 3999. A write
-                ' position past it means the second half is being filled.
+                ' The first half ends at BufferBytes/2 - 1, so with 8000 bytes at 3999. A write
+                ' position past it means the second half, from 4000, is being filled.
                 If nCurrentWritePosition > (dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0) Then
-                    dsCaptureBuffer.Read(dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0, MemoryAudData, nCurrentWritePosition - (dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0), 0)
+                    dsCaptureBuffer.Read(dsCaptureBufferDescription.BufferBytes / 2.0, MemoryAudData, nCurrentWritePosition - (dsCaptureBufferDescription.BufferBytes / 2.0), 0)
                 Else
                     dsCaptureBuffer.Read(0, MemoryAudData, nCurrentWritePosition, Microsoft.DirectX.DirectSound.LockFlag.None)
                 End If
@@ -84,7 +84,7 @@ Public Class audio
 
     ''' <summary>
     ''' Runs on its own thread. Each wake-up reads the half the writer has just left, which is
-    ''' BufferBytes/2 - 1 bytes.
+    ''' BufferBytes/2 bytes.
     ''' </summary>
     Private Sub Process_HandleCaptureBufferEvent()
         Dim nCurrentReadPosition As Integer
@@ -102,9 +102,9 @@ Public Class audio
                     dsCaptureBuffer.GetCurrentPosition(nCurrentReadPosition, nCurrentWritePosition)
 
                     If nCurrentWritePosition > (dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0) Then
-                        dsCaptureBuffer.Read(0, MemoryAudData, dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0, Microsoft.DirectX.DirectSound.LockFlag.None)
+                        dsCaptureBuffer.Read(0, MemoryAudData, dsCaptureBufferDescription.BufferBytes / 2.0, Microsoft.DirectX.DirectSound.LockFlag.None)
                     Else
-                        dsCaptureBuffer.Read(dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0, MemoryAudData, dsCaptureBufferDescription.BufferBytes / 2.0 - 1.0, Microsoft.DirectX.DirectSound.LockFlag.None)
+                        dsCaptureBuffer.Read(dsCaptureBufferDescription.BufferBytes / 2.0, MemoryAudData, dsCaptureBufferDescription.BufferBytes / 2.0, Microsoft.DirectX.DirectSound.LockFlag.None)
                     End If
                     RaiseEvent GotWavData(MemoryAudData)
                 End If

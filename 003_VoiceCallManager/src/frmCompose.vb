@@ -20,47 +20,50 @@ Partial Public Class frmCompose
             app.Workbooks.Open(txtpath.Text)
 
         Dim sheet As Microsoft.Office.Interop.Excel.Worksheet
-        sheet = wb.Worksheets("Sheet1")
-        Dim c As Integer
-        k = 2
-        ' c is the number of columns read per row: 1 for text format, 2 for audio format.
-        Select Case fformat
-            Case 1  'Text
-                c = 1
-            Case 2  'Audio
-                c = 2
-        End Select
+        Try
+            sheet = wb.Worksheets("Sheet1")
+            Dim c As Integer
+            k = 2
+            ' c is the number of columns read per row: 1 for text format, 2 for audio format.
+            Select Case fformat
+                Case 1  'Text
+                    c = 1
+                Case 2  'Audio
+                    c = 2
+            End Select
 
-        Dim ii As Integer = 1
-        ReDim a(1)
-        ' Row 1 is taken as a header. Reading stops at the first row whose column A is empty.
-        While sheet.Range("A" & k).Value <> Nothing
-            ' Columns are walked by character code, so A holds the number and, in audio format, B
-            ' holds that row's audio path.
-            j = Asc("A")
-            For i = 1 To c
-                If sheet.Range(Chr(j) & k).Value <> Nothing Then
-                    a(i - 1) = sheet.Range(Chr(j) & k).Value
-                Else
-                    a(i - 1) = ""
+            Dim ii As Integer = 1
+            ReDim a(1)
+            ' Row 1 is taken as a header. Reading stops at the first row whose column A is empty.
+            While sheet.Range("A" & k).Value <> Nothing
+                ' Columns are walked by character code, so A holds the number and, in audio format, B
+                ' holds that row's audio path.
+                j = Asc("A")
+                For i = 1 To c
+                    If sheet.Range(Chr(j) & k).Value <> Nothing Then
+                        a(i - 1) = sheet.Range(Chr(j) & k).Value
+                    Else
+                        a(i - 1) = ""
+                    End If
+                    j = j + 1
+                Next
+
+                ' In text format every row shares the one audio file from txtaudio1.
+                If fformat = 1 Then ' text
+                    audiopath = txtaudio1.Text
+                ElseIf fformat = 2 Then 'audio
+                    audiopath = a(1)
                 End If
-                j = j + 1
-            Next
 
-            ' In text format every row shares the one audio file from txtaudio1.
-            If fformat = 1 Then ' text
-                audiopath = txtaudio1.Text
-            ElseIf fformat = 2 Then 'audio
-                audiopath = a(1)
-            End If
-
-            fname = a(0)
-            QueueCall(cmbchannel1.Text, cmbpriority1.Text)
-            k = k + 1
-        End While
-
-        wb.Close()
-        app.Quit()
+                fname = a(0)
+                QueueCall(cmbchannel1.Text, cmbpriority1.Text)
+                k = k + 1
+            End While
+        Finally
+            ' Runs on an error too, so no Excel is left running with the workbook open.
+            wb.Close()
+            app.Quit()
+        End Try
 
         sheet = Nothing
         wb = Nothing
@@ -156,8 +159,9 @@ Partial Public Class frmCompose
         Svoice.Rate = rate
         Svoice.Volume = volume
         ' The position of vpname in ListBox1 is used as the index into GetVoices, so ListBox1
-        ' must list the installed voices in the same order that GetVoices returns them.
-        Svoice.Voice = Svoice.GetVoices("", "").Item(ListBox1.Items.IndexOf(vpname))
+        ' must list the installed voices in the same order that GetVoices returns them. A name
+        ' not listed there picks the first voice.
+        Svoice.Voice = Svoice.GetVoices("", "").Item(Math.Max(0, ListBox1.Items.IndexOf(vpname)))
         Svoice.Speak(text, svsf)
         fs.Close()
         Return audiopath
@@ -299,7 +303,7 @@ Partial Public Class frmCompose
             Svoice.Volume = volume
             ' The voice is picked by vpname's position in ListBox1, so ListBox1 must list the
             ' voices in the same order that GetVoices returns them.
-            Dim voice As SpObjectToken = Svoice.GetVoices("", "").Item(ListBox1.Items.IndexOf(vpname))
+            Dim voice As SpObjectToken = Svoice.GetVoices("", "").Item(Math.Max(0, ListBox1.Items.IndexOf(vpname)))
             Svoice.Voice = voice
             Svoice.Speak(toconvert, svsf)
             sa.Close()
@@ -396,7 +400,7 @@ Partial Public Class frmCompose
             Svoice.AudioOutputStream = sa
             Svoice.Rate = rate
             Svoice.Volume = volume
-            Dim voice As SpObjectToken = Svoice.GetVoices("", "").Item(ListBox1.Items.IndexOf(vpname))
+            Dim voice As SpObjectToken = Svoice.GetVoices("", "").Item(Math.Max(0, ListBox1.Items.IndexOf(vpname)))
             Svoice.Voice = voice
             Svoice.Speak(toconvert, svsf)
             sa.Close()

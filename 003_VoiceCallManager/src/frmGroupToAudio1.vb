@@ -365,9 +365,10 @@ Public Class frmGroupToAudio1
         Svoice.AudioOutputStream = sf
         Svoice.Rate = spe
         Svoice.Volume = vol
-        ' The voice is picked by the profile's person name's position in ListBox1. This only works
-        ' while ListBox1 keeps the same order as GetVoices, which FillVoiceList gives it.
-        Svoice.Voice = Svoice.GetVoices("", "").Item(ListBox1.Items.IndexOf(nam))
+        ' The voice is picked by the profile's person name's position in ListBox1 (the first voice
+        ' when it is not there). This only works while ListBox1 keeps the same order as GetVoices,
+        ' which FillVoiceList gives it.
+        Svoice.Voice = Svoice.GetVoices("", "").Item(Math.Max(0, ListBox1.Items.IndexOf(nam)))
         ' svsf is never assigned, so Speak gets default flags and runs synchronously. That is why
         ' sf.Close after it sees all the audio written.
         Svoice.Speak(entrytext, svsf)
@@ -402,7 +403,7 @@ Public Class frmGroupToAudio1
         Svoice.AudioOutputStream = sf
         Svoice.Rate = spe
         Svoice.Volume = vol
-        Svoice.Voice = Svoice.GetVoices("", "").Item(ListBox1.Items.IndexOf(nam))
+        Svoice.Voice = Svoice.GetVoices("", "").Item(Math.Max(0, ListBox1.Items.IndexOf(nam)))
         Svoice.Speak(entrytext, svsf)
         sf.Close()
       End If
@@ -421,10 +422,11 @@ Public Class frmGroupToAudio1
           com.ExecuteNonQuery()
         End If
       Else
-        com = New OleDb.OleDbCommand("update " & tbl & " set audiofile=?,dtmfentry=? where groupname=? ", con)
+        com = New OleDb.OleDbCommand("update " & tbl & " set audiofile=?,dtmfentry=? where groupname=? and dtmfentry=? ", con)
         com.Parameters.AddWithValue("?", audiofile)
         com.Parameters.AddWithValue("?", Val(cmbdtmf.Text))
         com.Parameters.AddWithValue("?", cmbgroup.Text)
+        com.Parameters.AddWithValue("?", Val(cmbdtmf.Text))
         com.ExecuteNonQuery()
       End If
       ' Clearing context makes the next save an insert unless Edit is pressed again.
@@ -559,28 +561,32 @@ Public Class frmGroupToAudio1
     ' header.
     F.CopyTo(filename, True)
     xlApp = New Microsoft.Office.Interop.Excel.Application
-    xlWorkBook = xlApp.Workbooks.Open(filename)
-    xlWorkSheet = xlWorkBook.ActiveSheet
-    com = New OleDb.OleDbCommand("select GroupName,DtmfEntry,AudioFile  from " & tbl & " order by groupname", con)
-    dr = com.ExecuteReader
-    ' Data starts at row 2.
-    Dim k As Int32 = 2
-    Dim l As Int32
-    Dim C As Int32
-    Do While dr.Read
-      ' 65 is the character code of "A", so C = 0 to 2 write columns A to C.
-      l = 65
-      For C = 0 To 2
-        xlWorkSheet.Range(Chr(l) & k).Value = dr(C)
-        l = l + 1
-      Next
-      k = k + 1
-    Loop
-    dr.Close()
-    xlWorkBook.Save()
-    xlWorkBook.Close()
-    ' Quit closes the Excel process that was started. The references are cleared after it.
-    xlApp.Quit()
+    Try
+      xlWorkBook = xlApp.Workbooks.Open(filename)
+      xlWorkSheet = xlWorkBook.ActiveSheet
+      com = New OleDb.OleDbCommand("select GroupName,DtmfEntry,AudioFile  from " & tbl & " order by groupname", con)
+      dr = com.ExecuteReader
+      ' Data starts at row 2.
+      Dim k As Int32 = 2
+      Dim l As Int32
+      Dim C As Int32
+      Do While dr.Read
+        ' 65 is the character code of "A", so C = 0 to 2 write columns A to C.
+        l = 65
+        For C = 0 To 2
+          xlWorkSheet.Range(Chr(l) & k).Value = dr(C)
+          l = l + 1
+        Next
+        k = k + 1
+      Loop
+      xlWorkBook.Save()
+    Finally
+      ' Quit closes the Excel process that was started, on an error too. The references are
+      ' cleared after it.
+      If dr IsNot Nothing Then dr.Close()
+      If xlWorkBook IsNot Nothing Then xlWorkBook.Close()
+      xlApp.Quit()
+    End Try
     xlWorkSheet = Nothing
     xlWorkBook = Nothing
     xlApp = Nothing

@@ -28,7 +28,8 @@ Public Class frmOutbox
         ' Format(..., 'Short Date'), so both sides depend on the same regional short date format.
         com = New OleDb.OleDbCommand("select count(*) from outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "'", con)
         totrow = com.ExecuteScalar
-        pgnum = 1
+        ' Coming back to the form keeps the page its query shows.
+        If pgnum = 0 Then pgnum = 1
         ' Page count is the row count divided by 1000, rounded up: 2500 rows give 3 pages, 2000
         ' give 2, and 0 give 0.
         If totrow Mod OutCount > 0 Then
@@ -330,9 +331,9 @@ Public Class frmOutbox
                     a(i) = ""
                 End If
             Next i
-            str = a(0)
+            str = CsvField(a(0))
             For i = 1 To dr.FieldCount - 1
-                str = str + "," + a(i)
+                str = str + "," + CsvField(a(i))
             Next i
             SW.WriteLine(str)
         End While
@@ -478,8 +479,9 @@ Public Class frmOutbox
     End Sub
 
     Private Sub cmdsearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsearch.Click
-        ' At least one field must be filled, otherwise the WHERE clause would be left empty.
-        If txtdtfrom.Text = "" And txtdtto.Text = "" And txtmobile.Text = "" And cmbaudio.Text = "" And cmbchannel.Text = "" And cmbpriority.Text = "" Then
+        ' Both dates, or at least one other field, must be filled, otherwise the WHERE clause would
+        ' be left empty.
+        If (Not IsDate(txtdtfrom.Text) Or Not IsDate(txtdtto.Text)) And txtmobile.Text = "" And cmbaudio.Text = "" And cmbchannel.Text = "" And cmbpriority.Text = "" Then
             MsgBox("Enter Details for Proper Search.", , "Enter Details")
         Else
             flag = False
@@ -487,7 +489,7 @@ Public Class frmOutbox
             expquery = "select MobileNo,PersonName,AudioPath,Channel,CreateddtTm,Priority,MessageID from outbox where"
             query = "select top " & OutCount & " * from outbox where"
             cntquery = "select count(*) from Outbox where"
-            If txtdtfrom.Text <> "" And txtdtto.Text <> "" Then
+            If IsDate(txtdtfrom.Text) And IsDate(txtdtto.Text) Then
                 ' The end date is moved one day on because BETWEEN on a date-only literal means
                 ' midnight. From 6/1/2011 to 6/3/2011 becomes between #6/1/2011# and #6/4/2011#,
                 ' so calls during 6/3 are included. Access reads # literals month first, hence the
@@ -552,12 +554,14 @@ Public Class frmOutbox
             query = query & " order by AutoNo"
             wherepart1 = " order by autono"
             search = True
+            pgnum = 1
             ReadFolder()
             Panel1.Hide()
         End If
     End Sub
 
     Private Sub cmdfirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdfirst.Click
+        If all Then Exit Sub
         pgnum = 1
         If search = False Then
             query = "select top " & OutCount & " * from [Select top " & totrow - (pgnum - 1) * OutCount & " * from Outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
@@ -571,6 +575,7 @@ Public Class frmOutbox
         ReadFolder()
     End Sub
     Private Sub cmdlast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdlast.Click
+        If all Then Exit Sub
         pgnum = totpg
         If search = False Then
             query = "select top " & OutCount & " * from [Select top " & totrow - (pgnum - 1) * OutCount & " * from Outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
@@ -584,6 +589,7 @@ Public Class frmOutbox
         ReadFolder()
     End Sub
     Private Sub cmdprevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprevious.Click
+        If all Then Exit Sub
         If pgnum > 1 Then pgnum = pgnum - 1
         If search = False Then
             query = "select top " & OutCount & " * from [Select top " & totrow - (pgnum - 1) * OutCount & " * from Outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
@@ -598,7 +604,9 @@ Public Class frmOutbox
         ReadFolder()
     End Sub
     Private Sub cmdnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdnext.Click
-        ' Paging is clamped between 1 and totpg before the query is rebuilt.
+        ' All shows every row on one page. Otherwise paging is clamped between 1 and totpg before
+        ' the query is rebuilt.
+        If all Then Exit Sub
         If pgnum < totpg Then pgnum = pgnum + 1
         If search = False Then
             ' Access paging without OFFSET. The inner query takes the newest (totrow -

@@ -127,7 +127,7 @@ Public Class frmOutboxDirectory
 
     Private Sub cmdselect1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdselect1.Click
         FolderBrowserDialog1.ShowNewFolderButton = False
-        FolderBrowserDialog1.SelectedPath = CStr(0)
+        FolderBrowserDialog1.SelectedPath = txtaudio.Text
         If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
             txtaudio.Text = FolderBrowserDialog1.SelectedPath & "\"
         End If

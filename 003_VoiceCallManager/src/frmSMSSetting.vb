@@ -210,7 +210,7 @@ Public Class frmSMSSetting
                 dr = com.ExecuteReader()
                 If dr.Read Then
                     cmbchannel.Text = dr("channel")
-                    txtsms.Text = dr("smstext")
+                    txtsms.Text = dr("smstext").ToString
                 End If
                 dr.Close()
             Else

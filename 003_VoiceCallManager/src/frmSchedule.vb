@@ -175,14 +175,15 @@ Public Class frmSchedule
             mobile = li.SubItems(2).Text
             strdt = li.SubItems(7).Text
             strtime = li.SubItems(8).Text
+            ' A row without a date and time cannot be matched, so it is left as it is.
+            If Not IsDate(strdt) Or Not IsDate(strtime) Then Continue For
             com1 = New OleDb.OleDbCommand("select status from schedule where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
             com1.Parameters.AddWithValue("@mobileno", mobile)
             com1.Parameters.AddWithValue("@scheduledate", CDate(strdt))
             com1.Parameters.AddWithValue("@scheduletime", CDate(strtime))
             dr1 = com1.ExecuteReader()
-            dr1.Read()
             ' Only UnProcessed calls are paused, and other statuses are left as they are.
-            If dr1("status") = "UnProcessed" Then
+            If dr1.Read() AndAlso dr1("status") = "UnProcessed" Then
                 com = New OleDb.OleDbCommand("update schedule set status='Pause' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
                 com.Parameters.AddWithValue("@mobileno", mobile)
                 com.Parameters.AddWithValue("@scheduledate", CDate(strdt))
@@ -203,14 +204,15 @@ Public Class frmSchedule
             mobile = li.SubItems(2).Text
             strdt = li.SubItems(7).Text
             strtime = li.SubItems(8).Text
+            ' A row without a date and time cannot be matched, so it is left as it is.
+            If Not IsDate(strdt) Or Not IsDate(strtime) Then Continue For
             com1 = New OleDb.OleDbCommand("select status from schedule where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
             com1.Parameters.AddWithValue("@mobileno", mobile)
             com1.Parameters.AddWithValue("@scheduledate", CDate(strdt))
             com1.Parameters.AddWithValue("@scheduletime", CDate(strtime))
             dr1 = com1.ExecuteReader()
-            dr1.Read()
             ' Only paused calls are set back to UnProcessed.
-            If dr1("status") = "Pause" Then
+            If dr1.Read() AndAlso dr1("status") = "Pause" Then
                 com = New OleDb.OleDbCommand("update schedule set status='UnProcessed' where mobileno=? and scheduledate like ? and scheduletime like ? ", con)
                 com.Parameters.AddWithValue("@mobileno", mobile)
                 com.Parameters.AddWithValue("@scheduledate", CDate(strdt))
@@ -269,16 +271,16 @@ Public Class frmSchedule
             For i = 0 To dr.FieldCount - 1
                 If dr.Item(i).ToString <> Nothing Then
 
-                    ' a has eight slots, one for each selected column. Values are written as they
-                    ' are, so a comma inside a value adds an extra field.
+                    ' a has eight slots, one for each selected column. A value holding a comma is
+                    ' written in quotes.
                     a(i) = dr.Item(i)
                 Else
                     a(i) = ""
                 End If
             Next
-            str = a(0)
+            str = CsvField(a(0))
             For i = 1 To dr.FieldCount - 1
-                str = str & "," & a(i)
+                str = str & "," & CsvField(a(i))
             Next
             objWriter.WriteLine(str)
         End While

@@ -65,7 +65,8 @@ Public Class frmSent
         ' Short Date format.
         com = New OleDbCommand("select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' ", con)
         totrow = com.ExecuteScalar()
-        pgnum = 1
+        ' Coming back to the form keeps the page its query shows.
+        If pgnum = 0 Then pgnum = 1
         ' The page count is rounded up: 2500 rows give 3 pages, 2000 give 2, and 0 give 0.
         If totrow Mod SentCount > 0 Then
             totpg = (Math.Truncate(totrow / SentCount)) + 1
@@ -423,9 +424,9 @@ Public Class frmSent
                     a(i) = ""
                 End If
             Next
-            str = a(0)
+            str = CsvField(a(0))
             For i = 1 To dr.FieldCount - 1
-                str = str & "," & a(i)
+                str = str & "," & CsvField(a(i))
             Next
             sw.WriteLine(str)
         Loop
@@ -572,7 +573,9 @@ Public Class frmSent
     End Function
 
     Private Sub cmdsearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdsearch.Click
-        If txtdtfrom.Text = "" And txtdtto.Text = "" And txtmobile.Text = "" And cmbaudio.Text = "" And cmbpriority.Text = "" And cmbchannel.Text = "" And cmbreason.Text = "" And cmbcomplete.Text = "" Then
+        ' Both dates, or at least one other field, must be filled, otherwise the WHERE clause would
+        ' be left empty.
+        If (Not IsDate(txtdtfrom.Text) Or Not IsDate(txtdtto.Text)) And txtmobile.Text = "" And cmbaudio.Text = "" And cmbpriority.Text = "" And cmbchannel.Text = "" And cmbreason.Text = "" And cmbcomplete.Text = "" Then
             MsgBox("Enter Details for Proper Search.", , "Enter Details")
             Exit Sub
         End If
@@ -581,9 +584,9 @@ Public Class frmSent
         expquery = "select " & expcols & " from " & tbl & " where "
         query = "select top " & SentCount & " * from " & tbl & " where"
         cntquery = "select count(*) from " & tbl & " where"
-        ' A date range is applied only when both boxes are filled; one box alone adds no
+        ' A date range is applied only when both boxes hold dates; one box alone adds no
         ' condition.
-        If txtdtfrom.Text <> "" And txtdtto.Text <> "" Then
+        If IsDate(txtdtfrom.Text) And IsDate(txtdtto.Text) Then
             ' One day is added to the To date because the bound is a midnight value. A To date of
             ' day D becomes midnight of D+1, so calls made later on day D are still kept. M/d/yyyy
             ' is used because Access reads # date literals month-first. This filter is on
@@ -671,13 +674,13 @@ Public Class frmSent
         query = query & " order by AutoNo"
         wherepart1 = " order by autono"
         search = True
+        pgnum = 1
         ReadFolder()
         Panel1.Hide()
     End Sub
 
     Private Sub alltool_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles alltool.Click
-        ' search stays False, so the paging buttons rebuild today's query rather than paging this
-        ' list.
+        ' Every row is on this one page, so the paging buttons leave it as it is.
         all = True
         search = False
         pgnum = 1
@@ -698,6 +701,7 @@ Public Class frmSent
     End Sub
 
     Private Sub cmdfirst_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdfirst.Click
+        If all Then Exit Sub
         pgnum = 1
         If Not search Then
             ' Page N is built in two steps. The inner query keeps the highest
@@ -723,6 +727,7 @@ Public Class frmSent
 
     Private Sub cmdlast_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdlast.Click
         ' totrow and totpg come from the last load.
+        If all Then Exit Sub
         pgnum = totpg
         If Not search Then
             query = "select top " & SentCount & " * from [Select top " & totrow - ((pgnum - 1) * SentCount) & " * from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' order by autono desc; ]. as t1 order by autono"
@@ -738,6 +743,7 @@ Public Class frmSent
 
     Private Sub cmdprevious_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdprevious.Click
         ' The page stays at 1 at the start, but the query is still rebuilt and reloaded.
+        If all Then Exit Sub
         If pgnum > 1 Then
             pgnum = pgnum - 1
         End If
@@ -755,6 +761,7 @@ Public Class frmSent
 
     Private Sub cmdnext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdnext.Click
         ' The page stops at totpg, but the query is still rebuilt and reloaded.
+        If all Then Exit Sub
         If pgnum < totpg Then
             pgnum = pgnum + 1
         End If

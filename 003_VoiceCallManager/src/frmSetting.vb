@@ -89,11 +89,10 @@ Public Class frmSetting
     Private Sub cmdaudio_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdaudio.Click
         OpenFileDialog1.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         OpenFileDialog1.Filter = "Audio Files(*.wav,*.mp3,*.wma)|*.wav;*.mp3;*.wma"
-        ' A cancelled dialog then leaves an empty name, which also clears txtfile.
+        ' A cancelled dialog then leaves an empty name, and txtfile keeps its file.
         OpenFileDialog1.FileName = ""
         OpenFileDialog1.ShowDialog()
         str = OpenFileDialog1.FileName
-        txtfile.Text = str
         Dim ext As String
         If str <> "" Then
             Try
@@ -101,6 +100,7 @@ Public Class frmSetting
                 ' "wav".
                 ext = LCase(str.Substring(str.LastIndexOf(".") + 1))
                 If ext = "wav" Or ext = "mp3" Or ext = "wma" Then
+                    txtfile.Text = str
                 Else
                     MsgBox("Invalid File Type", , "Invalid Type")
                     Exit Sub

@@ -170,6 +170,7 @@ Public Class frmStartVoiceCall
             cmbvol1.Enabled = True
             Voiceflag(1) = True
             thrVoiceCall(1) = Nothing
+            PBSignal1.Load((AppPath & "\Resources\Signal_strength_0.png").Replace("\", IO.Path.DirectorySeparatorChar))
         End If
         If cmdstop2.Enabled = True Then
             cmdstart2.Enabled = True

@@ -213,7 +213,8 @@ Public Class frmVoiceProfile
     End Sub
     Private Sub lsvvprofile_KeyUp(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles lsvvprofile.KeyUp
 
-        If e.KeyCode = Keys.Delete Then
+        ' As the Delete button, the key does nothing while a profile is being added or edited.
+        If e.KeyCode = Keys.Delete And deletetool1.Enabled Then
             DeleteRecords()
         End If
 

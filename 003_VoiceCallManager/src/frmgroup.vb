@@ -294,9 +294,10 @@ Public Class frmGroup
                 com = New OleDb.OleDbCommand("insert into contactmaster values('" & Rep(a(0)) & "','" & Rep(a(1)) & "','" & Rep(a(2)) & "','" & Rep(group) & "',True)", con)
                 com.ExecuteNonQuery()
             End While
-            file_reader.Close()
         Catch ex As Exception
             MsgBox(ex.ToString & vbCrLf & ex.Message)
+        Finally
+            file_reader.Close()
         End Try
         ' Split left a sized to the last line read; the other routines fill a(0) to a(2).
         ReDim a(10)
@@ -306,29 +307,33 @@ Public Class frmGroup
         Dim xlapp As New Microsoft.Office.Interop.Excel.Application
         Dim xlbook As Microsoft.Office.Interop.Excel.Workbook
         Dim xlsheet As Microsoft.Office.Interop.Excel.Worksheet
-        xlbook = xlapp.Workbooks.Open(filename)
-        ' The sheet must be named "Sheet1". Row 1 is a header, and reading stops at the first row
-        ' whose column A is empty.
-        xlsheet = xlbook.Worksheets("Sheet1")
-        k = 2
-        While xlsheet.Range("A" & k).Value <> Nothing
-            ' Chr(65) to Chr(67) are columns A to C. For example, row 5 reads A5, B5 and C5.
-            j = 65
-            For i = 1 To 3
-                If (xlsheet.Range("" & Chr(j) & k).Value <> Nothing) Then
-                    a(i - 1) = xlsheet.Range("" & Chr(j) & k).Value
-                Else
-                    ' An empty cell is stored as "", so one missing field does not stop the row.
-                    a(i - 1) = ""
-                End If
-                j = j + 1
-            Next
-            k = k + 1
-            com = New OleDb.OleDbCommand("insert into contactmaster values('" & Rep(a(0)) & "','" & Rep(a(1)) & "','" & Rep(a(2)) & "','" & Rep(group) & "',True)", con)
-            com.ExecuteNonQuery()
-        End While
-        xlbook.Close()
-        xlapp.Quit()
+        Try
+            xlbook = xlapp.Workbooks.Open(filename)
+            ' The sheet must be named "Sheet1". Row 1 is a header, and reading stops at the first row
+            ' whose column A is empty.
+            xlsheet = xlbook.Worksheets("Sheet1")
+            k = 2
+            While xlsheet.Range("A" & k).Value <> Nothing
+                ' Chr(65) to Chr(67) are columns A to C. For example, row 5 reads A5, B5 and C5.
+                j = 65
+                For i = 1 To 3
+                    If (xlsheet.Range("" & Chr(j) & k).Value <> Nothing) Then
+                        a(i - 1) = xlsheet.Range("" & Chr(j) & k).Value
+                    Else
+                        ' An empty cell is stored as "", so one missing field does not stop the row.
+                        a(i - 1) = ""
+                    End If
+                    j = j + 1
+                Next
+                k = k + 1
+                com = New OleDb.OleDbCommand("insert into contactmaster values('" & Rep(a(0)) & "','" & Rep(a(1)) & "','" & Rep(a(2)) & "','" & Rep(group) & "',True)", con)
+                com.ExecuteNonQuery()
+            End While
+        Finally
+            ' Runs on an error too, so no Excel is left running with the workbook open.
+            If xlbook IsNot Nothing Then xlbook.Close()
+            xlapp.Quit()
+        End Try
         xlsheet = Nothing
         xlbook = Nothing
         xlapp = Nothing
@@ -413,25 +418,29 @@ Public Class frmGroup
         ' The chosen file is overwritten with the template, and rows are then written from row 2.
         ' The template's own header row is kept.
         fileinfo.CopyTo(filename, True)
-        xlbook = xlapp.Workbooks.Open(filename)
-        xlsheet = xlbook.ActiveSheet
-        com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster" & If(group Is Nothing, "", " where groupname='" & Rep(group) & "'") & " order by firstname", con)
-        dr = com.ExecuteReader
-        ' Row 1 belongs to the template, and columns A to C receive FirstName, LastName and
-        ' MobileNo.
-        k = 2
-        While dr.Read()
-            j = 65
-            For i = 0 To 2
-                xlsheet.Range("" & Chr(j) & k).Value = dr(i)
-                j = j + 1
-            Next
-            k = k + 1
-        End While
-        dr.Close()
-        xlbook.Save()
-        xlbook.Close()
-        xlapp.Quit()
+        Try
+            xlbook = xlapp.Workbooks.Open(filename)
+            xlsheet = xlbook.ActiveSheet
+            com = New OleDb.OleDbCommand("select FirstName,LastName,MobileNo from contactmaster" & If(group Is Nothing, "", " where groupname='" & Rep(group) & "'") & " order by firstname", con)
+            dr = com.ExecuteReader
+            ' Row 1 belongs to the template, and columns A to C receive FirstName, LastName and
+            ' MobileNo.
+            k = 2
+            While dr.Read()
+                j = 65
+                For i = 0 To 2
+                    xlsheet.Range("" & Chr(j) & k).Value = dr(i)
+                    j = j + 1
+                Next
+                k = k + 1
+            End While
+            xlbook.Save()
+        Finally
+            ' Runs on an error too, so no reader stays open and no Excel is left running.
+            If dr IsNot Nothing Then dr.Close()
+            If xlbook IsNot Nothing Then xlbook.Close()
+            xlapp.Quit()
+        End Try
         xlsheet = Nothing
         xlbook = Nothing
         xlapp = Nothing

@@ -151,10 +151,12 @@ Public Class EngineTests
     End Sub
 
     <Fact>
-    Public Sub ACallerWithNeitherAutoReplyNorForwardIsHungUp()
+    Public Sub ACallerWithNeitherAutoReplyNorForwardIsHungUpAndTheChannelAnswersTheNextCall()
         StartChannel("BSNL 3G", "", caller:="+919000000001")
-        Assert.True(channel.Join(15000))
+        Assert.False(channel.Join(8000))
         Assert.Empty(Rows("select * from inbox"))
+        Exec("insert into groupaudiofile values('G',0,?)", Path.Combine(dir, "play.wav"))
+        Assert.Single(WaitFor("select * from inbox"))
         [Stop]()
     End Sub
 End Class

@@ -24,16 +24,21 @@ Public Class FeederTests
         File.WriteAllText(inbox & "9000000001.txt", "a.wav")
         File.WriteAllText(inbox & "+919111111111.txt", "Hello from the folder")
         File.WriteAllText(inbox & "12ab.txt", "a.wav")
+        ' Two requests for one number in one pass speak into files of their own.
+        File.WriteAllText(inbox & "9222222222.txt", "First words")
+        File.WriteAllText(inbox & "9222222222_2.txt", "Second words")
         dOutFlag = False
-        Dim worker As New DirOutboxClass(inbox, inbox, "Any", 2, "P")
+        ' A profile with no voiceprofile row speaks with the first voice.
+        Dim worker As New DirOutboxClass(inbox, inbox, "Any", 2, "None")
         Dim t As New Thread(AddressOf worker.CheckOutboxDir) With {.IsBackground = True}
         t.Start()
-        Dim rows As List(Of String) = WaitFor("select mobileno,personname,audiopath,channel,priority from outbox order by mobileno", 2)
+        Dim rows As List(Of String) = WaitFor("select mobileno,personname,audiopath,channel,priority from outbox order by mobileno", 4)
         dOutFlag = True
         Assert.True(t.Join(5000))
         Assert.Equal("9000000001|Ann Lee|" & inbox & "a.wav|Any|2", rows(0))
         Assert.StartsWith("9111111111||", rows(1))
         Assert.True(File.Exists(rows(1).Split("|"c)(2).Replace("\", "/")))
+        Assert.NotEqual(rows(2).Split("|"c)(2), rows(3).Split("|"c)(2))
         Assert.Empty(Directory.GetFiles(inbox, "*.txt"))
     End Sub
 
@@ -56,6 +61,12 @@ Public Class FeederTests
             Thread.Sleep(100)
         Next
         Assert.Empty(Directory.GetFiles(inbox, "*.txt"))
+        ' A script named by a path with forward slashes is spoken beside it.
+        Dim script As String = Path.Combine(dir, "msg.txt")
+        File.WriteAllText(script, "Meeting moved")
+        File.WriteAllText(inbox & "9000000001.txt", "9444444444 " & script)
+        Dim spoken As List(Of String) = WaitFor("select audiopath from outbox where mobileno='9444444444'")
+        Assert.True(File.Exists(spoken.Single().Replace("\", "/")))
         fOutFlag = True
         Assert.True(t.Join(5000))
     End Sub
@@ -68,7 +79,8 @@ Public Class FeederTests
         Directory.CreateDirectory(audio)
         File.WriteAllText(audio & "b.wav", "")
         File.WriteAllLines(Path.Combine(hub, "accounts.txt"), {"u,p"})
-        File.WriteAllLines(Path.Combine(hub, "u.jobs"), {"9000000001,9000000002|Hello from the web", "9000000003|b.wav"})
+        ' A job whose file cannot be fetched is left out; two spoken jobs for one number get files of their own.
+        File.WriteAllLines(Path.Combine(hub, "u.jobs"), {"9000000001,9000000002|Hello from the web", "9000000003|b.wav", "9000000004|http://127.0.0.1:18434/none.wav", "9000000001|Hello again"})
         Dim root As String = TestDb.Root()
         Dim server As Process = Process.Start("mono", root & "/stubs/Hub/bin/Debug/net48/Hub.exe " & hub)
         Thread.Sleep(1500)
@@ -79,12 +91,13 @@ Public Class FeederTests
             Dim worker As New WebRead(1, "Any", 3)
             Dim t As New Thread(AddressOf worker.ReadData) With {.IsBackground = True}
             t.Start()
-            Dim rows As List(Of String) = WaitFor("select mobileno,personname,audiopath,priority from outbox order by mobileno", 3)
+            Dim rows As List(Of String) = WaitFor("select mobileno,personname,audiopath,priority from outbox order by mobileno,autono", 4)
             WebReadFlag = True
-            Assert.Equal(3, rows.Count)
+            Assert.Equal(4, rows.Count)
             Assert.StartsWith("9000000001|Ann Lee|" & audio, rows(0))
-            Assert.EndsWith(".wav|3", rows(1))
-            Assert.Equal("9000000003||" & audio & "b.wav|3", rows(2))
+            Assert.NotEqual(rows(0), rows(1))
+            Assert.EndsWith(".wav|3", rows(2))
+            Assert.Equal("9000000003||" & audio & "b.wav|3", rows(3))
             Assert.Equal("", File.ReadAllText(Path.Combine(hub, "u.jobs")).Trim())
         Finally
             server.Kill()

@@ -48,6 +48,7 @@ Public Class HttpApiTests
             Dim row() As String = Rows("select mobileno,audiopath,scheduledate,scheduletime,status from schedule")(0).Split("|"c)
             Assert.Equal({"9000000003", "12/31/2030", "10:30:00", "UnProcessed"}, {row(0), row(2), row(3), row(4)})
             Assert.True(New FileInfo(row(1).Replace("\", "/")).Length > 1000)
+            Assert.Equal("Submitted Successfully...", ask("/SendVoiceCall?username=u&password=p&mobileno=100&typeofcall=text&voice=http://127.0.0.1:18432/t.txt"))
             Assert.Equal("Invalid User Name Or Password", ask("/SendVoiceCall?username=u&password=x&mobileno=1" & audio))
             Assert.Equal("Your Validity is Expired", ask("/SendVoiceCall?username=old&password=p&mobileno=1" & audio))
             Assert.Equal({"False"}, Rows("select checkactive from UserManagement where username='old'"))

@@ -23,6 +23,9 @@ Public Class MainModuleTests
         Assert.Equal(" " & New String("b"c, 149), File.ReadAllText(dir & "name_1.txt"))
         Generate(dir, "name", "third")
         Assert.Equal("third", File.ReadAllText(dir & "name_2.txt"))
+        ' With no space to split at, the piece is the first 159 characters.
+        Assert.Empty(Answering(Sub() GenerateSMS(dir, "solid", New String("c"c, 200))))
+        Assert.Equal({New String("c"c, 159), New String("c"c, 41)}, {File.ReadAllText(dir & "solid.txt"), File.ReadAllText(dir & "solid_1.txt")})
     End Sub
 
     <Fact>

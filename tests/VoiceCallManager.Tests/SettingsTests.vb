@@ -49,6 +49,12 @@ Public Class SettingsTests
         Next
         Assert.Equal({"Channel1|Thanks"}, Rows("select * from smssettings"))
         Assert.Equal("Thanks", ObjSMSSetting.lsvsetting.Items(0).SubItems(2).Text)
+        ' Ticking an entry whose text is empty (NULL) shows it with no text.
+        Exec("update smssettings set smstext=NULL")
+        ObjSMSSetting.canceltool1.PerformClick()
+        ObjSMSSetting.lsvsetting.Items(0).Checked = False
+        ObjSMSSetting.lsvsetting.Items(0).Checked = True
+        Assert.Equal({"Channel1", ""}, {ObjSMSSetting.cmbchannel.Text, ObjSMSSetting.txtsms.Text})
         ObjSMSSetting.Close()
 
         ObjMDI.mnumapsim.PerformClick()

@@ -42,10 +42,9 @@ Public Class PDUDecoder
                     If TempMS.IE Is Nothing = False Then
                         Dim UDH As String = TempMS.IE(0).Data
                         ' Only the first information element is read; characters 5-6 give the
-                        ' total part count and 7-8 the current part, converted from text to
-                        ' Integer.
-                        B.EMSTotolPiece = Mid(UDH, 5, 2)
-                        B.EMSCurrentPiece = Mid(UDH, 7, 2)
+                        ' total part count and 7-8 the current part, both in hex.
+                        B.EMSTotolPiece = Convert.ToInt32(Mid(UDH, 5, 2), 16)
+                        B.EMSCurrentPiece = Convert.ToInt32(Mid(UDH, 7, 2), 16)
                     End If
                 Case SMS.SMSBase.SMSType.SMS_RECEIVED
                     TempMS = New SMS.SMS_RECEIVED(PDUCode)
@@ -59,8 +58,8 @@ Public Class PDUDecoder
                     If TempMS.DesAddressType = 145 Then B.DestinationNumber = "+" & B.DestinationNumber
                     If TempMS.IE Is Nothing = False Then
                         Dim UDH As String = TempMS.IE(0).Data
-                        B.EMSTotolPiece = Mid(UDH, 5, 2)
-                        B.EMSCurrentPiece = Mid(UDH, 7, 2)
+                        B.EMSTotolPiece = Convert.ToInt32(Mid(UDH, 5, 2), 16)
+                        B.EMSCurrentPiece = Convert.ToInt32(Mid(UDH, 7, 2), 16)
                     End If
                 Case SMS.SMSBase.SMSType.SMS_SUBMIT
                     TempMS = New SMS.SMS_SUBMIT(PDUCode)
