@@ -38,10 +38,10 @@ Public Class EngineTests
         Return v
     End Function
 
-    ''' <summary>A capture in which the caller keys 1 (its two tones) after the given seconds.</summary>
-    Private Shared Function KeysOne(ByVal after As String) As String
+    ''' <summary>A capture in which the caller keys 1 (its two tones; with row 941, *) after the given seconds.</summary>
+    Private Shared Function KeysOne(ByVal after As String, Optional ByVal row As String = "697") As String
         Dim keys As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".wav")
-        Process.Start("sox", "-n -r 11025 -b 8 -c 1 " & keys & " synth 0.8 sine 697 sine 1209 remix 1,2 pad " & after & " 3").WaitForExit()
+        Process.Start("sox", "-n -r 11025 -b 8 -c 1 " & keys & " synth 0.8 sine " & row & " sine 1209 remix 1,2 pad " & after & " 3").WaitForExit()
         Return keys
     End Function
 
@@ -136,6 +136,10 @@ Public Class EngineTests
                                                                                    End Sub)
         Assert.Equal({"9000000001|AutoReply|1"}, WaitFor("select mobileno,type,dtmfentry from inbox"))
         Assert.Contains("Playing File : /tmp/one.wav", VoiceLog(1))
+        [Stop]()
+        ' A key with no selection file, such as *, is logged with the call.
+        StartChannel("BSNL 3G", "", caller:="+919000000001", keys:=KeysOne("0.5", "941"), setup:=Sub(play) Exec("insert into groupaudiofile values('G',0,?)", play))
+        Assert.Equal({"9000000001|AutoReply|*"}, WaitFor("select mobileno,type,dtmfentry from inbox"))
         [Stop]()
     End Sub
 
