@@ -66,4 +66,21 @@ Public Class SettingsTests
         ObjSimMap.Close()
         ObjMDI.Hide()
     End Sub
+
+    <Fact>
+    Public Sub AnEditOnTheGroupSelectionScreenChangesTheRowOfItsKeyOnly()
+        OpenMain()
+        Exec("insert into groupselectionfile values('G',1,'one.wav')")
+        Exec("insert into groupselectionfile values('G',2,'two.wav')")
+        ObjMDI.mnugroupselaudio.PerformClick()
+        ObjGroupSelAudio.cmbgroup.Text = "G"
+        ObjGroupSelAudio.edittool1.PerformClick()
+        ObjGroupSelAudio.cmbdtmf.Text = "1"
+        ObjGroupSelAudio.rdoaudio1.Checked = True
+        ObjGroupSelAudio.txtaudio1.Text = "new.wav"
+        ObjGroupSelAudio.savetool1.PerformClick()
+        Assert.Equal({"1|new.wav", "2|two.wav"}, Rows("select dtmfentry,audiofile from groupselectionfile order by dtmfentry"))
+        ObjGroupSelAudio.Close()
+        ObjMDI.Hide()
+    End Sub
 End Class
