@@ -11,5 +11,5 @@ if [ -n "${VCM_MODEM:-}" ]; then
   stubs/Modem/modem.sh start /dev/ttyUSB0 "$VCM_MODEM" "${VCM_IMSI:-404450000000001}" "${VCM_MODEM_LOG:-$PWD/modem.log}" ${VCM_CALLER:-}
 fi
 if [ -n "${VCM_HUB:-}" ]; then mono stubs/Hub/bin/Debug/net48/Hub.exe "$VCM_HUB" & fi
-exe=003_VoiceCallManager/src/bin/Debug/net48/VoiceCallManager.exe
+exe=VoiceCallManager/src/bin/Debug/net48/VoiceCallManager.exe
 if [ -z "${DISPLAY:-}" ]; then exec xvfb-run -a -s "-screen 0 1280x900x24" mono "$exe"; else exec mono "$exe"; fi
