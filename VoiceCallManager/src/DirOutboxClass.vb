@@ -112,7 +112,7 @@ Public Class DirOutboxClass
                         sr.Close()
                         If afile = "" Then
                             f.Delete()
-                            GoTo x
+                            GoTo NextFile
                         End If
                         ' Strips the country prefix, so "+919876543210.txt" is checked as
                         ' "9876543210.txt".
@@ -160,7 +160,7 @@ Public Class DirOutboxClass
                                     spfstream.Close()
                                 Else
                                     f.Delete()
-                                    GoTo x
+                                    GoTo NextFile
                                 End If
                             ElseIf LCase(afile).Contains(".wav") Then
                                 If afile.Contains("\") = False Then
@@ -168,7 +168,7 @@ Public Class DirOutboxClass
                                 End If
                                 If Not File.Exists(afile) Then
                                     f.Delete()
-                                    GoTo x
+                                    GoTo NextFile
                                 End If
                             ElseIf (Not LCase(afile).Contains(".txt") And Not LCase(afile).Contains(".mp3") And Not LCase(afile).Contains(".wav")) Then
                                 speechtext = afile
@@ -202,7 +202,7 @@ Public Class DirOutboxClass
                             f.Delete()
                             If dOutFlag Then Exit Sub
                         End If
-x:
+NextFile:
                     Next
                     If dOutFlag Then Exit Sub
                 End If

@@ -82,14 +82,14 @@ Public Class ForwardOutboxClass
                         sr.Close()
                         If afile = "" Then
                             f.Delete()
-                            GoTo A
+                            GoTo NextFile
                         End If
                         filename = filename.Replace("+91", "")
                         filename = filename.Trim
                         CheckMobile()
                         If flag = True Then
                             f.Delete()
-                            GoTo A
+                            GoTo NextFile
                         End If
                         mobile = filename1
                         group = ""
@@ -109,12 +109,12 @@ Public Class ForwardOutboxClass
                             Else
                                 tdr2.Close()
                                 f.Delete()
-                                GoTo A
+                                GoTo NextFile
                             End If
                             tdr2.Close()
                         Else
                             f.Delete()
-                            GoTo A
+                            GoTo NextFile
                         End If
 
                         many = False
@@ -145,13 +145,13 @@ Public Class ForwardOutboxClass
                                 spfstream.Close()
                             Else
                                 f.Delete()
-                                GoTo A
+                                GoTo NextFile
                             End If
                         ElseIf LCase(message).Contains(".wav") Then
                             If Not message.Contains("/") Then message = message.Insert(0, myAudioPath)
                             If File.Exists(message) = False Then
                                 f.Delete()
-                                GoTo A
+                                GoTo NextFile
                             End If
                         ElseIf LCase(message).Contains(".txt") = False And LCase(message).Contains(".wav") = False Then
                             speechtext = message
@@ -210,7 +210,7 @@ Public Class ForwardOutboxClass
 
                         f.Delete()
                         If fOutFlag = True Then Exit Sub
-A:                  Next
+NextFile:           Next
                     If fOutFlag = True Then Exit Sub
                 End If
                 Threading.Thread.Sleep(1000)

@@ -470,7 +470,7 @@ Public Class VoiceCallClass
                                             ' bytes give 11061. Offset 40 is the data chunk length
                                             ' in bytes.
                                             mbwWriter.Seek(4, SeekOrigin.Begin)
-                                            mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                            mbwWriter.Write(miSampleCount + 36)
                                             mbwWriter.Seek(40, SeekOrigin.Begin)
                                             mbwWriter.Write(miSampleCount)
                                             mbwWriter.Close()
@@ -535,7 +535,7 @@ Public Class VoiceCallClass
                                             mthrNotifyThread.Join()
                                             RecordCapturedData()
                                             mbwWriter.Seek(4, SeekOrigin.Begin)
-                                            mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                            mbwWriter.Write(miSampleCount + 36)
                                             mbwWriter.Seek(40, SeekOrigin.Begin)
                                             mbwWriter.Write(miSampleCount)
                                             mbwWriter.Close()
@@ -618,7 +618,7 @@ Public Class VoiceCallClass
                                                 mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
-                                                mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                                mbwWriter.Write(miSampleCount + 36)
                                                 mbwWriter.Seek(40, SeekOrigin.Begin)
                                                 mbwWriter.Write(miSampleCount)
                                                 mbwWriter.Close()
@@ -777,7 +777,7 @@ Public Class VoiceCallClass
                                                 mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
-                                                mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                                mbwWriter.Write(miSampleCount + 36)
                                                 mbwWriter.Seek(40, SeekOrigin.Begin)
                                                 mbwWriter.Write(miSampleCount)
                                                 mbwWriter.Close()
@@ -821,7 +821,7 @@ Public Class VoiceCallClass
                                                 mthrNotifyThread.Join()
                                                 RecordCapturedData()
                                                 mbwWriter.Seek(4, SeekOrigin.Begin)
-                                                mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                                mbwWriter.Write(miSampleCount + 36)
                                                 mbwWriter.Seek(40, SeekOrigin.Begin)
                                                 mbwWriter.Write(miSampleCount)
                                                 mbwWriter.Close()
@@ -896,7 +896,7 @@ Public Class VoiceCallClass
                                                     mthrNotifyThread.Join()
                                                     RecordCapturedData()
                                                     mbwWriter.Seek(4, SeekOrigin.Begin)
-                                                    mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                                    mbwWriter.Write(miSampleCount + 36)
                                                     mbwWriter.Seek(40, SeekOrigin.Begin)
                                                     mbwWriter.Write(miSampleCount)
                                                     mbwWriter.Close()
@@ -933,7 +933,7 @@ Public Class VoiceCallClass
                                         End If
                                     ElseIf s1.Contains("RING") Or s1.Contains(DisCommand1) Or s1.Contains(DisCommand2) Or s1.Contains(DisCommand3) Then
 ' Shared failure handling. It is also reached by GoTo when the dial command never returned OK.
-jkjkjk:                                 Status(myno) = "Fail"
+CallFailed:                             Status(myno) = "Fail"
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s1 & " In Fail Entry " & vbCrLf)
                                         s = ExecuteCommand("AT+CHUP")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s1 & " In Fail Entry " & vbCrLf)
@@ -1001,10 +1001,10 @@ jkjkjk:                                 Status(myno) = "Fail"
                                 ' that was never accepted is close to 0.
                                 If s.Contains("RING") Then
                                     startcall = Now
-                                    GoTo jkjkjk
+                                    GoTo CallFailed
                                 Else
                                     startcall = Now
-                                    GoTo jkjkjk
+                                    GoTo CallFailed
                                 End If
                             End If
 
@@ -1083,7 +1083,7 @@ jkjkjk:                                 Status(myno) = "Fail"
                             End If
                             If paudiopath <> "" Then
                                 autoreply = True
-                                GoTo iiko
+                                GoTo AnswerOrHangUp
                             End If
 
                             ' Only reached when no auto-reply audio exists. The forwarding
@@ -1109,15 +1109,15 @@ jkjkjk:                                 Status(myno) = "Fail"
                             End If
                             If paudiopath <> "" Then
                                 forward = True
-                                GoTo iiko
+                                GoTo AnswerOrHangUp
                             End If
 
                             ' With neither row found, both flags stay False and the code below
                             ' hangs up.
-                            GoTo iiko
+                            GoTo AnswerOrHangUp
                         End If
                     Next
-iiko:
+AnswerOrHangUp:
                     If autoreply Then
 
                         recdtmf = False
@@ -1147,7 +1147,7 @@ iiko:
                                 mthrNotifyThread.Join()
                                 RecordCapturedData()
                                 mbwWriter.Seek(4, SeekOrigin.Begin)
-                                mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                mbwWriter.Write(miSampleCount + 36)
                                 mbwWriter.Seek(40, SeekOrigin.Begin)
                                 mbwWriter.Write(miSampleCount)
                                 mbwWriter.Close()
@@ -1185,7 +1185,7 @@ iiko:
                                 mthrNotifyThread.Join()
                                 RecordCapturedData()
                                 mbwWriter.Seek(4, SeekOrigin.Begin)
-                                mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                mbwWriter.Write(miSampleCount + 36)
                                 mbwWriter.Seek(40, SeekOrigin.Begin)
                                 mbwWriter.Write(miSampleCount)
                                 mbwWriter.Close()
@@ -1276,7 +1276,7 @@ iiko:
                                     mthrNotifyThread.Join()
                                     RecordCapturedData()
                                     mbwWriter.Seek(4, SeekOrigin.Begin)
-                                    mbwWriter.Write(CType(Int(miSampleCount + 36), Integer))
+                                    mbwWriter.Write(miSampleCount + 36)
                                     mbwWriter.Seek(40, SeekOrigin.Begin)
                                     mbwWriter.Write(miSampleCount)
                                     mbwWriter.Close()

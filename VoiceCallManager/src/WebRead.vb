@@ -119,25 +119,25 @@ Public Class WebRead
                             messtr = answer.Substring(answer.IndexOf("mmsgg=") + 6)
                             messtr = messtr.Replace("=ENND", "")
                             messtr = messtr.Replace("Powered By www.provider.example", "")
-                            If Strings.LCase(messtr).Contains("http://") And (Strings.LCase(messtr).Contains(".mp3") Or Strings.LCase(messtr).Contains(".wav")) Then
+                            If LCase(messtr).Contains("http://") And (LCase(messtr).Contains(".mp3") Or LCase(messtr).Contains(".wav")) Then
                                 ds = messtr.Substring(messtr.LastIndexOf("/") + 1)
                                 ds = ds.Insert(0, audiopath)
-                                If Not IsInAudioFolder(ds) Then GoTo k1
+                                If Not IsInAudioFolder(ds) Then GoTo NextJob
                                 If System.IO.File.Exists(ds) = False Then
                                     p = messtr & " " & ds
-                                    If DownloadFile(messtr, ds) = 0 Then GoTo k1
+                                    If DownloadFile(messtr, ds) = 0 Then GoTo NextJob
                                     messtr = ds
                                 Else
                                     messtr = ds
                                 End If
 
-                            ElseIf Strings.LCase(messtr).Contains("http://") And Strings.LCase(messtr).Contains(".txt") Then
+                            ElseIf LCase(messtr).Contains("http://") And LCase(messtr).Contains(".txt") Then
                                 ds = messtr.Substring(messtr.LastIndexOf("/") + 1)
                                 ds = ds.Insert(0, audiopath)
-                                If Not IsInAudioFolder(ds) Then GoTo k1
+                                If Not IsInAudioFolder(ds) Then GoTo NextJob
                                 If System.IO.File.Exists(ds) = False Then
                                     p = messtr & " " & ds
-                                    If DownloadFile(messtr, ds) = 0 Then GoTo k1
+                                    If DownloadFile(messtr, ds) = 0 Then GoTo NextJob
                                     messtr = ds
                                 Else
                                     messtr = ds
@@ -146,7 +146,7 @@ Public Class WebRead
                                 speechtext = sw.ReadToEnd()
                                 sw.Close()
                                 messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
                                 spfstream.Format.Type = vformat
@@ -157,15 +157,15 @@ Public Class WebRead
                                 Svoice.Voice = Svoice.GetVoices.Item(perindex)
                                 Svoice.Speak(speechtext, svsf)
                                 spfstream.Close()
-                            ElseIf Strings.LCase(messtr).Contains(".txt") Then
+                            ElseIf LCase(messtr).Contains(".txt") Then
                                 messtr = messtr.Insert(0, audiopath)
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
-                                If System.IO.File.Exists(messtr) = False Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
+                                If System.IO.File.Exists(messtr) = False Then GoTo NextJob
                                 sw = New StreamReader(messtr)
                                 speechtext = sw.ReadToEnd()
                                 sw.Close()
                                 messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
                                 spfstream.Format.Type = vformat
@@ -176,7 +176,7 @@ Public Class WebRead
                                 Svoice.Voice = Svoice.GetVoices.Item(perindex)
                                 Svoice.Speak(speechtext, svsf)
                                 spfstream.Close()
-                            ElseIf Strings.LCase(messtr).Contains("http://") Then
+                            ElseIf LCase(messtr).Contains("http://") Then
                                 Dim request As WebRequest = WebRequest.Create(messtr)
                                 Dim response1 As HttpWebResponse = DirectCast(request.GetResponse(), HttpWebResponse)
                                 Dim dataStream As Stream = response1.GetResponseStream()
@@ -184,7 +184,7 @@ Public Class WebRead
                                 speechtext = reader.ReadToEnd()
                                 reader.Close()
                                 messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
                                 spfstream.Format.Type = vformat
@@ -195,10 +195,10 @@ Public Class WebRead
                                 Svoice.Voice = Svoice.GetVoices.Item(perindex)
                                 Svoice.Speak(speechtext, svsf)
                                 spfstream.Close()
-                            ElseIf Strings.LCase(messtr).Contains(".txt") = False And Strings.LCase(messtr).Contains("http://") = False And Strings.LCase(messtr).Contains(".mp3") = False And Strings.LCase(messtr).Contains(".wav") = False Then
+                            ElseIf LCase(messtr).Contains(".txt") = False And LCase(messtr).Contains("http://") = False And LCase(messtr).Contains(".mp3") = False And LCase(messtr).Contains(".wav") = False Then
                                 speechtext = messtr
                                 messtr = FreeFileName(audiopath & mobstr.Substring(0, 10) & "_" & Replace(Replace(Replace(Now, "/", "_"), ":", "_"), " ", "_") & ".wav")
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
                                 Svoice = New SpeechLib.SpVoice
                                 spfstream = New SpeechLib.SpFileStream
                                 spfstream.Format.Type = vformat
@@ -209,10 +209,10 @@ Public Class WebRead
                                 Svoice.Voice = Svoice.GetVoices.Item(perindex)
                                 Svoice.Speak(speechtext, svsf)
                                 spfstream.Close()
-                            ElseIf Strings.LCase(messtr).Contains(".mp3") Or Strings.LCase(messtr).Contains(".wav") Then
+                            ElseIf LCase(messtr).Contains(".mp3") Or LCase(messtr).Contains(".wav") Then
                                 messtr = messtr.Insert(0, audiopath)
-                                If Not IsInAudioFolder(messtr) Then GoTo k1
-                                If System.IO.File.Exists(messtr) = False Then GoTo k1
+                                If Not IsInAudioFolder(messtr) Then GoTo NextJob
+                                If System.IO.File.Exists(messtr) = False Then GoTo NextJob
                             End If
 
 
@@ -230,7 +230,7 @@ Public Class WebRead
                                 com.Parameters.AddWithValue("@channel", mychannel)
                                 com.ExecuteNonQuery()
                             Next
-k1:
+NextJob:
                         Next
                     Else
                         Threading.Thread.Sleep(wdelay)

@@ -205,8 +205,7 @@ Public Class frmOutbox
         Dim res As String
         Try
             res = MessageBox.Show("Really  want to Delete Checked Records?", "Delete", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-            ' 6 is the value of DialogResult.Yes.
-            If res = 6 Then
+            If res = vbYes Then
                 checkedItems = lsvoutbox.CheckedItems
                 For Each li In checkedItems
                     no = li.SubItems(1).Text
