@@ -489,15 +489,10 @@ Public Class VoiceCallClass
                                         ' the row and sent in the web reply.
                                         detail = ExecuteCommand("AT+CEER")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                        ' -1 means no key has been fetched yet. Later keys are one
-                                        ' past the last, or past the table's highest when another
-                                        ' channel has written since. fauto, iauto and oauto
-                                        ' follow the same rule.
-                                        If sauto = -1 Then
-                                            sauto = FindNextNo("success")
-                                        Else
-                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                        End If
+                                        ' The key is one past the table's highest, or past this
+                                        ' channel's last key (-1 before the first) when that is
+                                        ' higher. fauto, iauto and oauto follow the same rule.
+                                        sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                         ' The "?" placeholders take, in order: mobileno, cname,
                                         ' cchannel, myChannel, cdate, detail and DTMFlog. The
                                         ' other values are built into the text, with paudiopath
@@ -549,11 +544,7 @@ Public Class VoiceCallClass
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s1 & " In Success Entry " & vbCrLf)
                                         detail = ExecuteCommand("AT+CEER")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                        If sauto = -1 Then
-                                            sauto = FindNextNo("success")
-                                        Else
-                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                        End If
+                                        sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                         tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
 
@@ -632,11 +623,7 @@ Public Class VoiceCallClass
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s & " In Success Entry " & vbCrLf)
                                             detail = ExecuteCommand("AT+CEER")
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                            If sauto = -1 Then
-                                                sauto = FindNextNo("success")
-                                            Else
-                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                            End If
+                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
 
@@ -663,11 +650,7 @@ Public Class VoiceCallClass
                                     Durtn(myno) = clsetup
                                     detail = ExecuteCommand("AT+CEER")
                                     VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                    If fauto = -1 Then
-                                        fauto = FindNextNo("fail")
-                                    Else
-                                        fauto = Math.Max(fauto + 1, FindNextNo("fail"))
-                                    End If
+                                    fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                     ' Fail rows have no duration or DTMF columns. The web reply
                                     ' sends duration 0 and callcomplete NO.
                                     tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
@@ -697,11 +680,7 @@ Public Class VoiceCallClass
                                         Durtn(myno) = clsetup
                                         detail = ExecuteCommand("AT+CEER")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                        If fauto = -1 Then
-                                            fauto = FindNextNo("fail")
-                                        Else
-                                            fauto = Math.Max(fauto + 1, FindNextNo("fail"))
-                                        End If
+                                        fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                         tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
                                         tcom2.ExecuteNonQuery()
@@ -791,11 +770,7 @@ Public Class VoiceCallClass
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s1 & " In Success Entry " & vbCrLf)
                                             detail = ExecuteCommand("AT+CEER")
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                            If sauto = -1 Then
-                                                sauto = FindNextNo("success")
-                                            Else
-                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                            End If
+                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
 
@@ -835,11 +810,7 @@ Public Class VoiceCallClass
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s1 & " In Success Entry " & vbCrLf)
                                             detail = ExecuteCommand("AT+CEER")
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                            If sauto = -1 Then
-                                                sauto = FindNextNo("success")
-                                            Else
-                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                            End If
+                                            sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                             tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
 
@@ -910,11 +881,7 @@ Public Class VoiceCallClass
                                                 VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & s & " In Success Entry " & vbCrLf)
                                                 detail = ExecuteCommand("AT+CEER")
                                                 VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                                If sauto = -1 Then
-                                                    sauto = FindNextNo("success")
-                                                Else
-                                                    sauto = Math.Max(sauto + 1, FindNextNo("success"))
-                                                End If
+                                                sauto = Math.Max(sauto + 1, FindNextNo("success"))
                                                 tcom2 = New OleDbCommand("insert into success values(" & sauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & "," & secs & "," & callcomplete & ",'CALL_END',?," & cmsgid & ",?)", tcon1)
                                                 AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail, DTMFlog)
 
@@ -942,11 +909,7 @@ CallFailed:                             Status(myno) = "Fail"
                                         Durtn(myno) = clsetup
                                         detail = ExecuteCommand("AT+CEER")
                                         VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                        If fauto = -1 Then
-                                            fauto = FindNextNo("fail")
-                                        Else
-                                            fauto = Math.Max(fauto + 1, FindNextNo("fail"))
-                                        End If
+                                        fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                         tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                         AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
                                         tcom2.ExecuteNonQuery()
@@ -970,11 +933,7 @@ CallFailed:                             Status(myno) = "Fail"
                                             Durtn(myno) = clsetup
                                             detail = ExecuteCommand("AT+CEER")
                                             VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
-                                            If fauto = -1 Then
-                                                fauto = FindNextNo("fail")
-                                            Else
-                                                fauto = Math.Max(fauto + 1, FindNextNo("fail"))
-                                            End If
+                                            fauto = Math.Max(fauto + 1, FindNextNo("fail"))
                                             tcom2 = New OleDbCommand("insert into fail values(" & fauto & ",?,?,'" & Rep(paudiopath) & "',?,?,?," & cpriorty & ",'" & Now & "'," & clsetup & ",'CALL_END',?," & cmsgid & ")", tcon1)
                                             AddTextParameters(tcom2, mobileno, cname, cchannel, myChannel, [cdate], detail)
                                             tcom2.ExecuteNonQuery()
@@ -1160,11 +1119,7 @@ AnswerOrHangUp:
                                 detail = ExecuteCommand("AT+CEER")
                                 VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
 
-                                If iauto = -1 Then
-                                    iauto = FindNextNo("inbox")
-                                Else
-                                    iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
-                                End If
+                                iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                 ' Inbox "?" order: mobileno, myChannel, detail, then DTMFlog.
                                 tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'AutoReply',?)", tcon1)
                                 AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
@@ -1199,11 +1154,7 @@ AnswerOrHangUp:
                                 detail = ExecuteCommand("AT+CEER")
                                 VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
 
-                                If iauto = -1 Then
-                                    iauto = FindNextNo("inbox")
-                                Else
-                                    iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
-                                End If
+                                iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                 tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'AutoReply',?)", tcon1)
                                 AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
 
@@ -1296,11 +1247,7 @@ AnswerOrHangUp:
                                     detail = ExecuteCommand("AT+CEER")
                                     VoiceLog(myno) = VoiceLog(myno).Insert(0, "Reply : " & detail & vbCrLf)
 
-                                    If iauto = -1 Then
-                                        iauto = FindNextNo("inbox")
-                                    Else
-                                        iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
-                                    End If
+                                    iauto = Math.Max(iauto + 1, FindNextNo("inbox"))
                                     tcom2 = New OleDbCommand("insert into inbox values(" & iauto & ",?,'" & Rep(paudiopath) & "',?,'" & Now & "'," & secs & "," & callcomplete & ",'CALL_END',?,'Forwarder',?)", tcon1)
                                     AddTextParameters(tcom2, mobileno, myChannel, detail, DTMFlog)
 
@@ -1312,11 +1259,7 @@ AnswerOrHangUp:
                                     tcom1.Parameters.AddWithValue("@groupname", group)
                                     tdr1 = tcom1.ExecuteReader
                                     While tdr1.Read
-                                        If oauto = -1 Then
-                                            oauto = FindNextNo("outbox")
-                                        Else
-                                            oauto = Math.Max(oauto + 1, FindNextNo("outbox"))
-                                        End If
+                                        oauto = Math.Max(oauto + 1, FindNextNo("outbox"))
                                         cname = tdr1.Item("firstname") & " " & tdr1.Item("lastname")
                                         cname = cname.Trim
                                         tcom3 = New OleDbCommand("insert into outbox values(" & oauto & ",?,?,'" & Rep(recordpath) & "',?,'" & Now & "'," & forwardprior & ",0) ", tcon1)

@@ -72,9 +72,7 @@ Public Class frmOutbox
         query = "select top " & OutCount & " * from Outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "' order by AutoNo"
         expquery = "select MobileNo,PersonName,AudioPath,Channel,CreateddtTm,Priority,MessageID from Outbox order by AutoNo"
         cntquery = "select count(*) from Outbox where Format (createddttm, 'Short Date') ='" & Now.Date & "'"
-        FillChannel()
-        FillAudioPath()
-        ReadFolder()
+        ' The lists, the page count and the rows are read by Activated.
         frmOutbox_Activated(sender, e)
     End Sub
     Private Sub CreateColumn(ByVal s As String, ByVal w As Integer)

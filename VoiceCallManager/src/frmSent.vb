@@ -49,7 +49,7 @@ Public Class frmSent
 
     ''' <summary>
     ''' This runs on every activation, so the lists, the row count and the grid are reloaded with
-    ''' the current query and paging restarts at page 1 whenever the form regains focus.
+    ''' the current query, on the page it showed.
     ''' </summary>
     Private Sub frmSent_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         ' Mono raises Activated before Load for a new MDI child; Load then runs it once the query is set.
@@ -86,11 +86,8 @@ Public Class frmSent
         ' row of the table, not only today's.
         expquery = "select " & expcols & " from " & tbl & " order by AutoNo"
         cntquery = "select count(*) from " & tbl & " where Format (" & datecol & ", 'Short Date') ='" & Now.Date & "' "
-        ReadFolder()
-        FillChannel()
-        FillAudioPath()
-        FillReason()
         no = -1
+        ' The lists, the page count and the rows are read by Activated.
         frmSent_Activated(sender, e)
     End Sub
 
